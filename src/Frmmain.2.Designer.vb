@@ -1,0 +1,53 @@
+Partial Class Frmmain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnumin As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents PicClose As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgList As System.Windows.Forms.ImageList
+    Friend WithEvents PicMin As System.Windows.Forms.PictureBox
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents CMS As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TSMenuShowMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutoStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FD As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Timer As System.Windows.Forms.Timer
+    Friend WithEvents BtnOperation As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Btntips As System.Windows.Forms.Button
+    Friend WithEvents LblSoftName As System.Windows.Forms.Label
+    Friend WithEvents Lvw As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents 检查更新ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMSLvw As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TSMnew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMdel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMchange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMpause As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Btnabout As System.Windows.Forms.Button
+    Friend WithEvents PnlSetting As System.Windows.Forms.Panel
+    Friend WithEvents PicLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents 访问官网ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 关于软件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Picmenu As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 提醒ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnSetting As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ChkAutoload As System.Windows.Forms.CheckBox
+    Friend WithEvents LblTipStartPosition As System.Windows.Forms.Label
+    Friend WithEvents CbTipStartPosition As System.Windows.Forms.ComboBox
+    Friend WithEvents Chkoldtips As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TimerMusic As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSMBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMLoad As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,1247 @@
+Option Compare Text
+Imports calendar
+Imports System.IO
+Imports calendar.Calendar
+Module base
+    Public Const SoftwareVer As Integer = 1001
+    '导入配置文件
+    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Private Declare Function DeletePrivateProfileSection Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal Section As String, ByVal NoKey As Integer, ByVal NoSetting As Integer, ByVal FileName As String) As Integer
+    Public tipsclass() As tips
+    Public frmtip() As Frmtips
+    Public frmOperation() As FrmTipsEarly
+    Public Type7tiptext As String
+    Public type6time As Date
+    Public type7time As Date
+    Public isnew As Boolean = False
+    Public isnewop As Boolean = False
+    Public isType7tip As Boolean = True
+    Public istipsLvwChoose As Boolean = True
+    Public Lvwnum As Integer = -1
+    Public lvwopnum As Integer = -1
+    Public tipnum() As Integer
+    Public Operationsnum() As Integer
+    Public OperationNowsnum() As Integer
+    Private result As DialogResult
+    Public Sub EraseINISection(ByVal INIFile As String, ByVal Section As String)
+        DeletePrivateProfileSection(Section, 0, 0, INIFile)
+    End Sub
+    Public Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As String
+        Dim strTemp As String
+        strTemp = ""
+        strTemp = LSet(strTemp, 256)
+        GetPrivateProfileString(Section, AppName, lpDefault, strTemp, Len(strTemp), FileName)
+        GetINI = Left(strTemp, InStr(strTemp, Chr(0)) - 1)
+    End Function
+    '写入配置文件
+    Public Function WriteINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As Long
+        WriteINI = WritePrivateProfileString(Section, AppName, lpDefault, FileName)
+    End Function
+
+    Public Function Getcurversion(ByVal filepath As String) As String
+        Try
+            Dim cversion As String = Diagnostics.FileVersionInfo.GetVersionInfo(filepath).FileVersion.ToString
+            Return cversion
+        Catch ex As Exception
+            Return Nothing
+        End Try
+
+    End Function
+    '判断今日是否显示提醒
+    Public Function ShowTipsToday(ByVal itm As Integer) As Boolean
+        If tipsclass(itm).TipsWorkday = True Then
+            If FrmCalendar.Cdr.isWorkday(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '工作日
+                Return True
+            End If
+        End If
+        If tipsclass(itm).TipsLawHoliday = True Then
+            If FrmCalendar.Cdr.isLawHoliday(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '调休
+                Return True
+            End If
+        End If
+        If tipsclass(itm).TipsWeekends = True Then
+            If FrmCalendar.Cdr.isWeekends(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '休息
+                If FrmCalendar.Cdr.isExtraWorkday(CType(Format(Now, "yyyy-MM-dd"), Date)) = False Then '非额外工作日
+                    Return True
+                End If
+            End If
+        End If
+
+        Return False
+
+    End Function
+    '新建提醒
+    Public Sub AddNewTip()
+        Dim sTime As String = ""
+        Dim tiptype As New Integer, tipOperationstype As New Integer
+        Dim getwoc As Boolean = False
+        Dim getwon As Boolean = True
+        Dim value As Integer
+        With Frmset
+            tiptype = setfrmset.gettipstype(.Lbltipstype.Text.ToString)
+            Select Case tiptype
+                Case 1
+                    If .ChkChineseDate.Checked Then
+                        sTime = FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0) + " " + .DTTime.Value.ToString("HH:mm")
+                    Else
+                        sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
+                    End If
+                Case 2
+                    sTime = "每天" + .DTTime.Value.ToString("HH:mm")
+                Case 3
+                    sTime = setfrmset.Getweekselect(getwon)
+                    sTime = "每周" + sTime + " " + .DTTime.Value.ToString("HH:mm")
+                Case 4
+                    sTime = "每月" + setfrmset.getdayselect(getwon) + " " + .DTTime.Value.ToString("HH:mm")
+                Case 5
+                    If .ChkChineseDate.Checked Then
+                        sTime = "每年" + Mid$(FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0), 6) + " " + .DTTime.Value.ToString("HH:mm")
+                    Else
+                        sTime = "每年" + .DTDate.Value.ToString("MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
+                    End If
+                Case 6
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(.TxtCircleDay.Text)) + "/" + Trim(Str(.TxtCircleHour.Text)) + "/" + Trim(Str(.TxtCircleMinute.Text))
+                Case 7
+                    getwon = True
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + setfrmset.getDefineSet(getwon)
+            End Select
+
+
+            If tipsclass(0).name = "$&NoOneTipsNow&$" Then
+                value = 1
+            Else
+                value = tipsclass.Count + 1
+            End If
+            WriteINI("tipstotal", "total", Trim(value), path)
+
+            If .PnlOperation.Visible = True Then
+                WriteINI("tips" + Trim(value), "tipssort", "3", path)
+            Else
+                WriteINI("tips" + Trim(value), "tipssort", "1", path)
+            End If
+
+            WriteINI("tips" + Trim(value), "name", .Txtname.Text, path)
+            WriteINI("tips" + Trim(value), "tipstext", .Txttipstext.Text, path)
+            WriteINI("tips" + Trim(value), "tipstime", sTime, path)
+            WriteINI("tips" + Trim(value), "tipsfoward", "0", path)
+            WriteINI("tips" + Trim(value), "isvalid", "有效", path)
+            WriteINI("tips" + Trim(value), "tipstype", tiptype, path)
+
+            If .PnlOperation.Visible = True Then '操作类
+                tipOperationstype = setfrmset.getOperationtype(.LblOperation.Text)
+                WriteINI("tips" + Trim(value), "Operationstype", tipOperationstype, path)
+                WriteINI("tips" + Trim(value), "OperationsTipsEarly", IIf(.ChkWarning.Checked = True, "1", "0"), path)
+                WriteINI("tips" + Trim(value), "OperationsCommand", .TxtChooseApp.Text, path)
+                Select Case tipOperationstype
+                    Case 1
+                        WriteINI("tips" + Trim(value), "OperationsCommandArg", IIf(.TxtOpenAppArg.Text <> "", .TxtOpenAppArg.Text, ""), path)
+                End Select
+            End If
+
+            If (.PnlOperation.Visible = True And .ChkWarning.Checked = True) Or .PnlOperation.Visible = False Then '提醒
+                WriteINI("tips" + Trim(value), "tipsmusic", .CBmusic.Text, path)
+                WriteINI("tips" + Trim(value), "tipsmusictype", setfrmset.getcbmusictype(Trim(.Lblmusictype.Text)), path)
+            End If
+
+            WriteINI("tips" + Trim(value), "isLunarCalendar", IIf(.ChkChineseDate.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinLawHoliday", IIf(.BtmHoliday.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinWeekends", IIf(.BtmWeekEnd.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinWorkday", IIf(.BtmWorkDay.Checked = True, "1", 0), path)
+
+            readini()
+            Frmset.Hide()
+        End With
+    End Sub
+    '新建操作
+    Public Sub AddNewOperation()
+        Dim sTime As String = ""
+        Dim temOperationstype As New Integer
+        Dim getwoc As Boolean = False
+        Dim getwon As Boolean = True
+        Dim value As Integer
+        With Frmset
+            temOperationstype = setfrmset.gettipstype(.Lbltipstype.Text.ToString)
+
+            Select Case temOperationstype
+                Case 1
+                    If .ChkChineseDate.Checked Then
+                        sTime = FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0) + " " + .DTTime.Value.ToString("HH:mm")
+                    Else
+                        sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
+                    End If
+                Case 2
+                    sTime = "每天" + .DTTime.Value.ToString("HH:mm")
+                Case 3
+                    sTime = setfrmset.Getweekselect(getwon)
+                    sTime = "每周" + sTime + " " + .DTTime.Value.ToString("HH:mm")
+                Case 4
+                    sTime = "每月" + setfrmset.getdayselect(getwon) + " " + .DTTime.Value.ToString("HH:mm")
+                Case 5
+                    If .ChkChineseDate.Checked Then
+                        sTime = "每年" + Mid$(FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0), 6) + " " + .DTTime.Value.ToString("HH:mm")
+                    Else
+                        sTime = "每年" + .DTDate.Value.ToString("MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
+                    End If
+                Case 6
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(.TxtCircleDay.Text)) + "/" + Trim(Str(.TxtCircleHour.Text)) + "/" + Trim(Str(.TxtCircleMinute.Text))
+            End Select
+
+
+            If tipsclass(0).name = "$&NoOneTipsNow&$" Then
+                value = 1
+            Else
+                value = tipsclass.Count + 1
+            End If
+            WriteINI("tipstotal", "total", Trim(value), path)
+            WriteINI("tips" + Trim(value), "tipssort", "1", path)
+            WriteINI("tips" + Trim(value), "name", .Txtname.Text, path)
+            WriteINI("tips" + Trim(value), "tipstext", .Txttipstext.Text, path)
+            WriteINI("tips" + Trim(value), "tipstime", sTime, path)
+            WriteINI("tips" + Trim(value), "tipsfoward", "0", path)
+            WriteINI("tips" + Trim(value), "isvalid", "有效", path)
+            WriteINI("tips" + Trim(value), "tipstype", temOperationstype, path)
+            WriteINI("tips" + Trim(value), "tipsmusic", .CBmusic.Text, path)
+            WriteINI("tips" + Trim(value), "tipsmusictype", setfrmset.getcbmusictype(Trim(.Lblmusictype.Text)), path)
+            WriteINI("tips" + Trim(value), "isLunarCalendar", IIf(.ChkChineseDate.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinLawHoliday", IIf(.BtmHoliday.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinWeekends", IIf(.BtmWeekEnd.Checked = True, "1", 0), path)
+            WriteINI("tips" + Trim(value), "tipsinWorkday", IIf(.BtmWorkDay.Checked = True, "1", 0), path)
+            With (Frmmain)
+                If tipsclass(0).name = "$&NoOneTipsNow&$" Then
+                    Dim itm2 As ListViewItem
+                    itm2 = .Lvw.Items.Add(tipsclass.Count + 1)
+                    itm2.SubItems.AddRange(New String() {Frmset.Txtname.Text, sTime, "有效", Frmset.Txttipstext.Text})
+                End If
+            End With
+            readini()
+            Frmset.Hide()
+        End With
+    End Sub
+    '导入提醒
+    Public Sub Loadtips(ByVal TipsFileName As String)
+        Dim num2 As Integer, num3 As Integer, num4 As Integer, num5 As Integer, norepeat As Integer = 0
+        setfrmset.path = Application.StartupPath + "\remind.eit"
+        Dim isnorepeat As Boolean
+        If File.Exists(TipsFileName) = False Then
+            MsgBox("未找到导入的提醒文件")
+            Exit Sub
+        End If
+
+
+        If GetINI("tipstotal", "total", "", path) <> "" Then
+            num4 = GetINI("tipstotal", "total", "", path)
+            If num4 < 1 Then
+                MsgBox("读取默认提醒文件错误，点击确定退出！")
+                Exit Sub
+            End If
+        Else
+            num4 = 0
+        End If
+
+        If GetINI("tipstotal", "total", "", TipsFileName) <> "" Then
+            num5 = GetINI("tipstotal", "total", "", TipsFileName)
+            If num5 < 1 Then
+                MsgBox("读取需导入的提醒文件错误，点击确定退出！")
+                Exit Sub
+            End If
+        Else
+            MsgBox("无法读取需导入的提醒文件或无提醒，点击确定退出！")
+            Exit Sub
+        End If
+
+        For num2 = 1 To num5
+            isnorepeat = False
+            For num3 = 1 To num4
+                If GetINI("tips" & Trim(num3), "name", "", path) = GetINI("tips" & Trim(num2), "name", "", TipsFileName) Then
+                    isnorepeat = True
+                End If
+            Next
+            If isnorepeat = False Then
+                norepeat += 1
+                If GetINI("tips" & Trim(num2), "tipssort", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipssort", GetINI("tips" & Trim(num2), "tipssort", "", TipsFileName), path)
+                End If
+
+                If GetINI("tips" & Trim(num2), "name", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "name", GetINI("tips" & Trim(num2), "name", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipstext", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipstext", GetINI("tips" & Trim(num2), "tipstext", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipstime", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipstime", GetINI("tips" & Trim(num2), "tipstime", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipsfoward", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsfoward", GetINI("tips" & Trim(num2), "tipsfoward", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "isvalid", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "isvalid", GetINI("tips" & Trim(num2), "isvalid", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipstype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipstype", GetINI("tips" & Trim(num2), "tipstype", "", TipsFileName), path)
+                End If
+
+                If GetINI("tips" & Trim(num2), "tipsmusic", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsmusic", GetINI("tips" & Trim(num2), "tipsmusic", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipsmusictype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsmusictype", GetINI("tips" & Trim(num2), "tipsmusictype", "", TipsFileName), path)
+                End If
+
+                If GetINI("tips" & Trim(num2), "Operationstype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "Operationstype", GetINI("tips" & Trim(num2), "Operationstype", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "OperationsTipsEarly", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsTipsEarly", GetINI("tips" & Trim(num2), "OperationsTipsEarly", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "OperationsCommand", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsCommand", GetINI("tips" & Trim(num2), "OperationsCommand", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "OperationsCommandArg", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsCommandArg", GetINI("tips" & Trim(num2), "OperationsCommandArg", "", TipsFileName), path)
+                End If
+
+                If GetINI("tips" & Trim(num2), "isLunarCalendar", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "isLunarCalendar", GetINI("tips" & Trim(num2), "isLunarCalendar", "", TipsFileName), path)
+                End If
+
+                If GetINI("tips" & Trim(num2), "tipsinLawHoliday", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinLawHoliday", GetINI("tips" & Trim(num2), "tipsinLawHoliday", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipsinWeekends", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinWeekends", GetINI("tips" & Trim(num2), "tipsinWeekends", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(num2), "tipsinWorkday", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinWorkday", GetINI("tips" & Trim(num2), "tipsinWorkday", "", TipsFileName), path)
+                End If
+            End If
+
+        Next
+        If norepeat = 0 Then
+            MsgBox("需导入提醒均与现有提醒重名，未导入！")
+            Exit Sub
+        End If
+        WriteINI("tipstotal", "total", Trim(num4 + norepeat), path)
+        readSettingInI()
+        readini()
+        MsgBox("导入完成！")
+    End Sub
+    '读取配置文件内容并填入主窗体
+    Public Sub readini()
+        Dim btm3 As ListViewItem
+        Dim path As String
+
+        Dim num4 As New Integer
+        With Frmmain
+            .Lvw.Sorting = SortOrder.None
+            .Lvw.Items.Clear()
+            .LvwOperation.Sorting = SortOrder.None
+            .LvwOperation.Items.Clear()
+            path = Application.StartupPath + "\remind.eit"
+            If File.Exists(path) = False Then
+                MsgBox("无法读取提醒文件，程序默认按无提醒启动！")
+            End If
+
+            If GetINI("tipstotal", "total", "", path) <> "" Then
+                num4 = GetINI("tipstotal", "total", "", path)
+                If num4 < 1 Then
+                    ReDim Preserve tipsclass(0)
+                    tipsclass(0) = New tips
+                    tipsclass(0).name = "$&NoOneTipsNow&$"
+                Else
+                    ReDim Preserve tipsclass(num4 - 1)
+                    For num5 As Integer = 0 To num4 - 1
+                        tipsclass(num5) = New tips
+
+                        If GetINI("tips" & Trim(num5 + 1), " isLunarCalendar", "", path) <> "" Then
+                            If GetINI("tips" & Trim(num5 + 1), " isLunarCalendar", "", path) = "1" Then
+                                tipsclass(num5).isLunarCalendar = True
+                            Else
+                                tipsclass(num5).isLunarCalendar = False
+                            End If
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipssort", "", path) <> "" Then
+                            tipsclass(num5).tipssort = GetINI("tips" & Trim(num5 + 1), "tipssort", "", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "name", "", path) <> "" Then
+                            tipsclass(num5).name = GetINI("tips" & Trim(num5 + 1), "name", "", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipstext", "", path) <> "" Then
+                            tipsclass(num5).tipstext = GetINI("tips" & Trim(num5 + 1), "tipstext", "", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipsfoward", "", path) <> "" Then
+                            tipsclass(num5).tipsfoward = GetINI("tips" & Trim(num5 + 1), "tipsfoward", "", path)
+                        End If
+
+
+                        If GetINI("tips" & Trim(num5 + 1), "isvalid", "", path) <> "" Then
+                            tipsclass(num5).isvalid = GetINI("tips" & Trim(num5 + 1), "isvalid", "", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipstype", "", path) <> "" Then
+                            tipsclass(num5).tipstype = GetINI("tips" & Trim(num5 + 1), "tipstype", "", path)
+                            Select Case tipsclass(num5).tipstype
+                                Case 3
+                                    If GetINI("tips" & Trim(num5 + 1), "tipstime", "", path) <> "" Then
+                                        tipsclass(num5).tipstime = GetINI("tips" & Trim(num5 + 1), "tipstime", "", path)
+                                    End If
+                                Case Else
+                                    If GetINI("tips" & Trim(num5 + 1), "tipstime", "", path) <> "" Then
+                                        tipsclass(num5).tipstime = GetINI("tips" & Trim(num5 + 1), "tipstime", "", path)
+                                    End If
+                            End Select
+
+                        End If
+
+                        If tipsclass(num5).tipssort = 3 Then '读取操作类
+                            If GetINI("tips" & Trim(num5 + 1), "Operationstype", "", path) <> "" Then
+                                tipsclass(num5).Operationstype = GetINI("tips" & Trim(num5 + 1), "Operationstype", "", path)
+                                Select Case tipsclass(num5).Operationstype
+                                    Case 1
+                                        If GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path) <> "" Then
+                                            tipsclass(num5).OperationsCommand = GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path)
+                                            If File.Exists(tipsclass(num5).OperationsCommand) Then
+                                                Debug.WriteLine(tipsclass(num5).OperationsCommand)
+
+                                            Else
+                                                Debug.WriteLine(tipsclass(num5).OperationsCommand + "找不到")
+                                                If tipsclass(num5).isvalid <> "暂停" Then
+                                                    result = MessageBox.Show("定时打开操作未找到'" & tipsclass(num5).OperationsCommand & "'！已暂停该任务，还请及时修改！", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                                    tipsclass(num5).isvalid = "暂停"
+                                                    WriteINI("tips" & Trim(num5 + 1), "isvalid", "暂停", path)
+                                                End If
+
+                                            End If
+                                            If GetINI("tips" & Trim(num5 + 1), "OperationsCommandArg", "", path) <> "" Then
+                                                tipsclass(num5).OperationsCommandArg = GetINI("tips" & Trim(num5 + 1), "OperationsCommandArg", "", path)
+                                            End If
+                                        End If
+                                    Case 2
+                                        If GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path) <> "" Then
+                                            tipsclass(num5).OperationsCommand = GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path)
+                                            tipsclass(num5).OperationsCommandArg = ""
+                                        End If
+                                    Case Else
+                                        tipsclass(num5).OperationsCommand = ""
+                                        tipsclass(num5).OperationsCommandArg = ""
+                                End Select
+                            End If
+
+                            If GetINI("tips" & Trim(num5 + 1), "OperationsTipsEarly", "", path) <> "" Then
+                                If GetINI("tips" & Trim(num5 + 1), "OperationsTipsEarly", "", path) = "1" Then
+                                    tipsclass(num5).OperationsTipsEarly = True
+                                Else
+                                    tipsclass(num5).OperationsTipsEarly = False
+                                End If
+                            End If
+                        End If
+
+                        If (tipsclass(num5).tipssort = 3 And tipsclass(num5).OperationsTipsEarly = True) Or tipsclass(num5).tipssort = 1 Then   '读取提醒类
+                            If GetINI("tips" & Trim(num5 + 1), " tipsmusic", "", path) <> "" Then
+                                tipsclass(num5).tipsmusic = GetINI("tips" & Trim(num5 + 1), " tipsmusic", "", path)
+                                tipsclass(num5).tipstempmusic = sFileCopy(tipsclass(num5).tipsmusic)
+                            End If
+
+                            If GetINI("tips" & Trim(num5 + 1), " tipsmusictype", "", path) <> "" Then
+                                tipsclass(num5).tipsmusictype = GetINI("tips" & Trim(num5 + 1), " tipsmusictype", "", path)
+                            End If
+
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "", path) <> "" Then
+                            If GetINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "", path) = "1" Then
+                                tipsclass(num5).TipsLawHoliday = True
+                            Else
+                                tipsclass(num5).TipsLawHoliday = False
+                            End If
+                        Else
+                            tipsclass(num5).TipsLawHoliday = True
+                            WriteINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "1", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipsinWeekends", "", path) <> "" Then
+                            If GetINI("tips" & Trim(num5 + 1), "tipsinWeekends", "", path) = "1" Then
+                                tipsclass(num5).TipsWeekends = True
+                            Else
+                                tipsclass(num5).TipsWeekends = False
+                            End If
+                        Else
+                            tipsclass(num5).TipsWeekends = True
+                            WriteINI("tips" & Trim(num5 + 1), "tipsinWeekends", "1", path)
+                        End If
+
+                        If GetINI("tips" & Trim(num5 + 1), "tipsinWorkday", "", path) <> "" Then
+                            If GetINI("tips" & Trim(num5 + 1), "tipsinWorkday", "", path) = "1" Then
+                                tipsclass(num5).TipsWorkday = True
+                            Else
+                                tipsclass(num5).TipsWorkday = False
+                            End If
+                        Else
+                            tipsclass(num5).TipsWorkday = True
+                            WriteINI("tips" & Trim(num5 + 1), "tipsinWorkday", "1", path)
+                        End If
+                        tipsclass(num5).Tipsshow = ShowTipsToday(num5)
+                        tipsclass(num5).isGetType6Time = False
+                        tipsclass(num5).isGetType7Time = False
+                        With (Frmmain)
+                            If tipsclass(num5).tipstype = 1 Then
+                                If tipsclass(num5).isLunarCalendar Then
+                                    If tipsclass(num5).isvalid <> "暂停" Then
+                                        If Date.Compare(CType(FrmCalendar.Cdr.CtoGDay2(tipsclass(num5).tipstime.Substring(0, InStr(tipsclass(num5).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(num5).tipstime.Substring(InStr(tipsclass(num5).tipstime, " ")) + ":00", Date), Now) > 0 Then
+                                            tipsclass(num5).isvalid = "有效"
+                                        Else
+                                            tipsclass(num5).isvalid = "过期"
+                                        End If
+                                    End If
+                                Else
+                                    If tipsclass(num5).isvalid <> "暂停" Then
+                                        If Date.Compare(CType(tipsclass(num5).tipstime, Date), Now) > 0 Then
+                                            tipsclass(num5).isvalid = "有效"
+                                        Else
+                                            tipsclass(num5).isvalid = "过期"
+                                        End If
+                                    End If
+                                End If
+                                WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                            End If
+                            If tipsclass(num5).tipstype = 7 Then
+                                If tipsclass(num5).isvalid <> "暂停" Then
+                                    If Type7isvalid(tipsclass(num5).tipstime) Then
+
+                                        tipsclass(num5).isvalid = "过期"
+                                        WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                                    Else
+                                        tipsclass(num5).isvalid = "有效"
+                                        WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                                    End If
+
+                                End If
+
+                            End If
+
+                            If tipsclass(num5).tipssort = 1 Then
+                                btm3 = .Lvw.Items.Add(num5 + 1)
+                            Else
+                                btm3 = .LvwOperation.Items.Add(num5 + 1)
+                            End If
+
+                            btm3.SubItems.AddRange(New String() {tipsclass(num5).name, tipsclass(num5).tipstime, tipsclass(num5).isvalid, tipsclass(num5).tipstext})
+                            If tipsclass(num5).tipstype = 1 Or tipsclass(num5).tipstype = 4 Or tipsclass(num5).tipstype = 5 Then
+                                If tipsclass(num5).isLunarCalendar Then
+                                    If tipsclass(num5).tipssort = 1 Then
+                                        .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.CornflowerBlue
+                                    Else
+                                        .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.CornflowerBlue
+                                    End If
+                                Else
+                                    If tipsclass(num5).tipssort = 1 Then
+                                        .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.Black
+                                    Else
+                                        .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.Black
+                                    End If
+                                End If
+                            Else
+                                If tipsclass(num5).tipssort = 1 Then
+                                    .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.Black
+                                Else
+                                    .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.Black
+                                End If
+                            End If
+
+                        End With
+
+
+                    Next
+                End If
+
+            Else
+                ReDim Preserve tipsclass(0)
+                tipsclass(0) = New tips
+                tipsclass(0).name = "$&NoOneTipsNow&$"
+            End If
+
+        End With
+    End Sub
+
+    Public Sub readSettingInI()
+        Dim ss As String, path2 As String
+        With Frmmain
+            path2 = Application.StartupPath + "\setting.ini" '更新path2
+            Dim info As New FileInfo(path2)
+            If info.Exists Then
+                If GetINI("Options", "Autostart", "", path2) <> "" Then
+                    ss = GetINI("Options", "Autostart", "", path2)
+                    If ss = "1" Then
+                        .mnuAutoStart.Checked = True
+                        .ChkAutoload.Checked = True
+                    Else
+                        .mnuAutoStart.Checked = False
+                        .ChkAutoload.Checked = False
+                    End If
+                Else
+                    MsgBox("无法加载开机运行设置，按默认")
+                    .mnuAutoStart.Checked = False
+                    .ChkAutoload.Checked = False
+                End If
+
+                If GetINI("Options", "oldtips", "", path2) <> "" Then
+                    ss = GetINI("Options", "oldtips", "", path2)
+                    If ss = "1" Then
+                        .Chkoldtips.Checked = True
+                    Else
+                        .Chkoldtips.Checked = False
+                    End If
+                Else
+                    MsgBox("无法加载‘启动后显示当日过期提醒’设置，按默认")
+                    .Chkoldtips.Checked = False
+                    WriteINI("Options", "oldtips", "0", Application.StartupPath + "\setting.ini")
+                End If
+
+                If GetINI("Options", "TipStartPosition", "", path2) <> "" Then
+                    ss = GetINI("Options", "TipStartPosition", "", path2)
+                    Select Case ss
+                        Case "1"
+                            .CbTipStartPosition.SelectedIndex = 0
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(0)
+                        Case "2"
+                            .CbTipStartPosition.SelectedIndex = 1
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(1)
+                        Case "3"
+                            .CbTipStartPosition.SelectedIndex = 2
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(2)
+                        Case "4"
+                            .CbTipStartPosition.SelectedIndex = 3
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(3)
+                        Case "5"
+                            .CbTipStartPosition.SelectedIndex = 4
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(4)
+                        Case Else
+                            .CbTipStartPosition.SelectedIndex = 0
+                            .CbTipStartPosition.Text = .CbTipStartPosition.Items(0)
+                    End Select
+                Else
+                    MsgBox("无法加载提醒窗口位置，按默认")
+                    .CbTipStartPosition.SelectedIndex = 0
+                    .CbTipStartPosition.Text = .CbTipStartPosition.Items(0)
+                End If
+            Else
+                MsgBox("无法读取配置文件，程序退出")
+                Application.Exit()
+            End If
+        End With
+    End Sub
+
+    '将主窗体所写内容回存到配置文件
+    Public Sub WriteINI()
+        Dim num1 As Integer, num2 As Integer, num3 As Integer
+        Dim inum As Integer = 0
+        Dim path As String = Application.StartupPath + "\remind.eit"
+        With Frmmain
+            If .Lvw.Items.Count > 0 Or .LvwOperation.Items.Count > 0 Then
+                If .Lvw.Items.Count > 0 Then
+                    For num1 = 0 To .Lvw.Items.Count - 1
+                        tipsclass(Int(.Lvw.Items(num1).SubItems(0).Text) - 1).isnotdel = True
+                        inum += 1
+                    Next
+                Else
+
+                End If
+                If .LvwOperation.Items.Count > 0 Then
+                    For num1 = 0 To .LvwOperation.Items.Count - 1
+                        tipsclass(Int(.LvwOperation.Items(num1).SubItems(0).Text) - 1).isnotdel = True
+                        inum += 1
+                    Next
+                End If
+
+                num3 = 0
+                WriteINI("tipstotal", "total", Str(inum), path)
+                For num1 = 0 To tipsclass.Count - 1
+                    EraseINISection(path, "tips" + Trim(num1 + 1))
+                    If tipsclass(num1).isnotdel = True Then
+                        WriteINI("tips" + Trim(num3 + 1), "tipssort", Trim(tipsclass(num1).tipssort), path)
+                        WriteINI("tips" + Trim(num3 + 1), "name", tipsclass(num1).name, path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipstext", tipsclass(num1).tipstext, path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipstime", tipsclass(num1).tipstime, path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipsfoward", "0", path)
+                        WriteINI("tips" + Trim(num3 + 1), "isvalid", tipsclass(num1).isvalid, path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipstype", tipsclass(num1).tipstype, path)
+                        If tipsclass(num1).tipssort = 3 Then    '写入操作类
+                            WriteINI("tips" + Trim(num3 + 1), "Operationstype", tipsclass(num1).Operationstype, path)
+                            WriteINI("tips" + Trim(num3 + 1), "OperationsTipsEarly", IIf(tipsclass(num1).OperationsTipsEarly = True, "1", "0"), path)
+
+                            If tipsclass(num1).Operationstype = 1 Then
+                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
+                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommandArg", If(tipsclass(num1).OperationsCommandArg <> "", tipsclass(num1).OperationsCommandArg, ""), path)
+                            End If
+                            If tipsclass(num1).Operationstype = 2 Then
+                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
+                            End If
+                        End If
+
+                        If (tipsclass(num1).tipssort = 3 And tipsclass(num1).OperationsTipsEarly = True) Or tipsclass(num1).tipssort = 1 Then     '写入提醒类
+                            WriteINI("tips" + Trim(num3 + 1), "tipsmusic", tipsclass(num1).tipsmusic, path)
+                            WriteINI("tips" + Trim(num3 + 1), "tipsmusictype", tipsclass(num1).tipsmusictype, path)
+                        End If
+
+                        WriteINI("tips" + Trim(num3 + 1), "isLunarCalendar", IIf(tipsclass(num1).isLunarCalendar = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipsinLawHoliday", IIf(tipsclass(num1).TipsLawHoliday = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipsinWeekends", IIf(tipsclass(num1).TipsWeekends = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num3 + 1), "tipsinWorkday", IIf(tipsclass(num1).TipsWorkday = True, "1", "0"), path)
+                        num3 += 1
+                    End If
+                Next
+            Else
+                If GetINI("tipstotal", "total", "", path) <> "" Then
+                    num1 = GetINI("tipstotal", "total", "", path)
+                    If num1 < 1 Then
+                        Exit Sub
+                    Else
+                        For num2 = 1 To num1
+                            EraseINISection(path, "tips" + Trim(num2))
+                        Next
+                        EraseINISection(path, "tipstotal")
+                    End If
+                End If
+            End If
+        End With
+    End Sub
+
+    Public Sub writeini2()
+        Dim num1 As Integer, num2 As Integer, num3 As Integer, icount2 As Integer
+        Dim path As String = Application.StartupPath + "\remind.eit"
+        With Frmmain
+            If .Lvw.Items.Count > 0 Or .LvwOperation.Items.Count > 0 Then
+                If .Lvw.Items.Count > 0 Then
+                    For num1 = 0 To .Lvw.Items.Count - 1
+                        tipsclass(Int(.Lvw.Items(num1).SubItems(0).Text) - 1).isnotdel = True
+                    Next
+                Else
+
+                End If
+
+                If .LvwOperation.Items.Count > 0 Then
+                    For num1 = 0 To .LvwOperation.Items.Count - 1
+                        tipsclass(Int(.LvwOperation.Items(num1).SubItems(0).Text) - 1).isnotdel = True
+                    Next
+                End If
+
+                num3 = 1
+                icount2 = tipsclass.Count
+
+                For num1 = 0 To .Lvw.Items.Count + .LvwOperation.Items.Count - 1
+                    If tipsclass(num1).isnotdel = False Then
+                        For num2 = num3 To tipsclass.Count - 1
+                            If tipsclass(num2).isnotdel = True Then
+                                tipsclass(num2).isnotdel = False
+                                tipsclass(num1).isnotdel = True
+                                tipsclass(num1).tipssort = tipsclass(num2).tipssort
+                                If tipsclass(num1).tipssort = 3 Then
+                                    tipsclass(num1).Operationstype = tipsclass(num2).Operationstype
+                                    tipsclass(num1).OperationsTipsEarly = tipsclass(num2).OperationsTipsEarly
+                                    If tipsclass(num1).Operationstype = 1 Then
+                                        tipsclass(num1).OperationsCommand = tipsclass(num2).OperationsCommand
+                                        tipsclass(num1).OperationsCommandArg = tipsclass(num2).OperationsCommandArg
+                                    End If
+
+                                    If tipsclass(num1).Operationstype = 2 Then
+                                        tipsclass(num1).OperationsCommand = tipsclass(num2).OperationsCommand
+                                    End If
+                                End If
+                                tipsclass(num1).isvalid = tipsclass(num2).isvalid
+                                tipsclass(num1).name = tipsclass(num2).name
+                                If (tipsclass(num1).tipssort = 3 And tipsclass(num1).OperationsTipsEarly = True) Or tipsclass(num1).tipssort = 1 Then
+                                    tipsclass(num1).tipsmusic = tipsclass(num2).tipsmusic
+                                    tipsclass(num1).tipsmusictype = tipsclass(num2).tipsmusictype
+                                End If
+                                tipsclass(num1).tipstext = tipsclass(num2).tipstext
+                                tipsclass(num1).tipstime = tipsclass(num2).tipstime
+                                tipsclass(num1).tipstype = tipsclass(num2).tipstype
+                                tipsclass(num1).isLunarCalendar = tipsclass(num2).isLunarCalendar
+                                tipsclass(num1).TipsLawHoliday = tipsclass(num2).TipsLawHoliday
+                                tipsclass(num1).TipsWeekends = tipsclass(num2).TipsWeekends
+                                tipsclass(num1).TipsWorkday = tipsclass(num2).TipsWorkday
+                                num3 = num1 + 1
+                                Exit For
+                            End If
+
+                        Next
+                    End If
+                Next
+                ReDim Preserve tipsclass(.Lvw.Items.Count + .LvwOperation.Items.Count - 1)
+
+                WriteINI("tipstotal", "total", Str(tipsclass.Count), path)
+                For num1 = 0 To icount2 - 1
+                    EraseINISection(path, "tips" + Trim(num1 + 1))
+                    If num1 <= tipsclass.Count - 1 Then
+                        WriteINI("tips" + Trim(num1 + 1), "tipssort", Trim(tipsclass(num1).tipssort), path)
+                        WriteINI("tips" + Trim(num1 + 1), "name", tipsclass(num1).name, path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipstext", tipsclass(num1).tipstext, path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipstime", tipsclass(num1).tipstime, path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipsfoward", "0", path)
+                        WriteINI("tips" + Trim(num1 + 1), "isvalid", tipsclass(num1).isvalid, path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipstype", tipsclass(num1).tipstype, path)
+                        If tipsclass(num1).tipssort = 3 Then
+                            WriteINI("tips" + Trim(num1 + 1), "Operationstype", tipsclass(num1).Operationstype, path)
+                            WriteINI("tips" + Trim(num1 + 1), "OperationsTipsEarly", IIf(tipsclass(num1).OperationsTipsEarly = True, "1", "0"), path)
+                            If tipsclass(num1).Operationstype = 1 Then
+                                WriteINI("tips" + Trim(num1 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
+                                WriteINI("tips" + Trim(num1 + 1), "OperationsCommandArg", If(tipsclass(num1).OperationsCommandArg <> "", tipsclass(num1).OperationsCommandArg, ""), path)
+                            End If
+                            If tipsclass(num1).Operationstype = 2 Then
+                                WriteINI("tips" + Trim(num1 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
+                            End If
+                        End If
+                        If (tipsclass(num1).tipssort = 3 And tipsclass(num1).OperationsTipsEarly = True) Or tipsclass(num1).tipssort = 1 Then
+                            WriteINI("tips" + Trim(num1 + 1), "tipsmusic", tipsclass(num1).tipsmusic, path)
+                            WriteINI("tips" + Trim(num1 + 1), "tipsmusictype", tipsclass(num1).tipsmusictype, path)
+                        End If
+                        WriteINI("tips" + Trim(num1 + 1), "isLunarCalendar", IIf(tipsclass(num1).isLunarCalendar = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipsinLawHoliday", IIf(tipsclass(num1).TipsLawHoliday = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipsinWeekends", IIf(tipsclass(num1).TipsWeekends = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(num1 + 1), "tipsinWorkday", IIf(tipsclass(num1).TipsWorkday = True, "1", "0"), path)
+                    End If
+
+                Next
+
+            Else
+                If GetINI("tipstotal", "total", "", path) <> "" Then
+                    num1 = GetINI("tipstotal", "total", "", path)
+                    If num1 < 1 Then
+                        Exit Sub
+                    Else
+                        For num2 = 1 To num1
+                            EraseINISection(path, "tips" + Trim(num2))
+                        Next
+
+                        EraseINISection(path, "tipstotal")
+                    End If
+                End If
+            End If
+        End With
+    End Sub
+    '返回星期汉字
+    Public Function weektochinese(ByVal weekstr As String) As String
+        Select Case weekstr
+            Case 1
+                Return "一"
+            Case 2
+                Return "二"
+            Case 3
+                Return "三"
+            Case 4
+                Return "四"
+            Case 5
+                Return "五"
+            Case 6
+                Return "六"
+            Case 0
+                Return "七"
+            Case Else
+                Return "一"  '只是为了可能的错误填入，一般不会选中
+        End Select
+    End Function
+    '判断是否闰年
+    Public Function isLeapYear(ByVal year As Integer) As Boolean
+        If (year Mod 4 = 0 And year Mod 100 <> 0) Or (year Mod 400 = 0) Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    Public Function getweek() As String
+        Dim r As String = "每周"
+        With Frmset
+            If .Chkweek1.Checked Then
+                r = r + "一" & "/"
+            End If
+
+            If .Chkweek2.Checked Then
+                r = r + "二" & "/"
+            End If
+
+            If .Chkweek3.Checked Then
+                r = r + "三" & "/"
+            End If
+
+            If .Chkweek4.Checked Then
+                r = r + "四" & "/"
+            End If
+
+            If .Chkweek5.Checked Then
+                r = r + "五" & "/"
+            End If
+
+            If .Chkweek6.Checked Then
+                r = r + "六" & "/"
+            End If
+
+            If .Chkweek7.Checked Then
+                r = r + "七" & "/"
+            End If
+        End With
+        Return r
+    End Function
+
+    Public Function getday() As String
+        Dim r As String = "每月"
+        With Frmset
+            If .Chkday1.Checked Then
+                r = r + "1" & "/"
+            End If
+
+            If .chkday2.Checked Then
+                r = r + "2" & "/"
+            End If
+
+            If .chkday3.Checked Then
+                r = r + "3" & "/"
+            End If
+
+            If .chkday4.Checked Then
+                r = r + "4" & "/"
+            End If
+
+            If .chkday5.Checked Then
+                r = r + "5" & "/"
+            End If
+
+            If .chkday6.Checked Then
+                r = r + "6" & "/"
+            End If
+
+            If .chkday7.Checked Then
+                r = r + "7" & "/"
+            End If
+
+            If .chkday8.Checked Then
+                r = r + "8" & "/"
+            End If
+
+            If .chkday9.Checked Then
+                r = r + "9" & "/"
+            End If
+
+            If .chkday10.Checked Then
+                r = r + "10" & "/"
+            End If
+
+            If .chkday11.Checked Then
+                r = r + "11" & "/"
+            End If
+
+            If .chkday12.Checked Then
+                r = r + "12" & "/"
+            End If
+
+            If .chkday13.Checked Then
+                r = r + "13" & "/"
+            End If
+
+            If .chkday14.Checked Then
+                r = r + "14" & "/"
+            End If
+
+            If .chkday15.Checked Then
+                r = r + "15" & "/"
+            End If
+
+            If .chkday16.Checked Then
+                r = r + "16" & "/"
+            End If
+
+            If .chkday17.Checked Then
+                r = r + "17" & "/"
+            End If
+
+            If .chkday18.Checked Then
+                r = r + "18" & "/"
+            End If
+
+            If .chkday19.Checked Then
+                r = r + "19" & "/"
+            End If
+
+            If .chkday20.Checked Then
+                r = r + "20" & "/"
+            End If
+
+
+            If .chkday21.Checked Then
+                r = r + "21" & "/"
+            End If
+
+
+            If .chkday22.Checked Then
+                r = r + "22" & "/"
+            End If
+
+
+            If .chkday23.Checked Then
+                r = r + "23" & "/"
+            End If
+
+
+            If .chkday24.Checked Then
+                r = r + "24" & "/"
+            End If
+
+
+            If .chkday25.Checked Then
+                r = r + "25" & "/"
+            End If
+
+
+            If .chkday26.Checked Then
+                r = r + "26" & "/"
+            End If
+
+            If .chkday27.Checked Then
+                r = r + "27" & "/"
+            End If
+
+            If .chkday28.Checked Then
+                r = r + "28" & "/"
+            End If
+
+            If .chkday29.Checked Then
+                r = r + "29" & "/"
+            End If
+
+            If .chkday30.Checked Then
+                r = r + "30" & "/"
+            End If
+
+            If .chkday31.Checked Then
+                r = r + "31" & "/"
+            End If
+        End With
+        Return r
+    End Function
+    '获取6类下次提醒时间
+    Public Function GetType6Time(ByVal typetime As String, ByVal itm As Integer) As Date
+
+        Dim lastday As Integer, lasthour As Integer, lastminute As Integer
+        Dim t2time As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
+
+        lastday = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
+        t2time = Mid$(t2time, InStr(t2time, "/") + 1)
+        lasthour = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
+        lastminute = Int(Mid$(t2time, InStr(t2time, "/") + 1))
+        GetType6Time = Mid$(typetime, 1, InStrRev(typetime, " ") - 1) & ":00"
+
+        Do Until Date.Compare(GetType6Time, Now) >= 0
+            GetType6Time = GetType6Time.AddDays(lastday)
+            GetType6Time = GetType6Time.AddHours(lasthour)
+            GetType6Time = GetType6Time.AddMinutes(lastminute)
+        Loop
+        tipsclass(itm).isGetType6Time = True
+        Return GetType6Time
+    End Function
+
+    Public Function GetType6LastTime(ByVal typetime As String) As Boolean
+
+        Dim lastday As Integer, lasthour As Integer, lastminute As Integer
+        Dim t2time As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
+
+        lastday = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
+        t2time = Mid$(t2time, InStr(t2time, "/") + 1)
+        lasthour = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
+        lastminute = Int(Mid$(t2time, InStr(t2time, "/") + 1))
+        Dim itime As Date = Mid$(typetime, 1, InStrRev(typetime, " ") - 1) & ":00"
+        Do Until Date.Compare(itime, Now) >= 0
+            itime = itime.AddDays(lastday)
+            itime = itime.AddHours(lasthour)
+            itime = itime.AddMinutes(lastminute)
+        Loop
+        itime = itime.AddMinutes(0 - lastminute)
+        itime = itime.AddHours(0 - lasthour)
+        itime = itime.AddDays(0 - lastday)
+        If itime.ToString("yyyy/MM/dd") = Now.ToString("yyyy/MM/dd") Then
+            Return True
+        Else
+            Return False
+        End If
+
+    End Function
+
+    '获取7类下次提醒时间
+    Public Function GetType7Time(ByVal typetime As String, ByVal itm As Integer) As Date
+        Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
+        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim ilastday As Integer
+        Dim ilasthour As Integer
+        Dim ilastminute As Integer
+        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
+        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
+        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
+        GetType7Time = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
+        Do While InStr(t2time, "|") > 0
+            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
+            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
+            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
+
+            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
+            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
+            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
+
+            If Mid$(t5time, 1, InStr(t5time, " ") - 1) = "0" Then
+                isType7tip = False
+            Else
+                isType7tip = True
+            End If
+
+            GetType7Time = GetType7Time.AddDays(ilastday)
+            GetType7Time = GetType7Time.AddHours(ilasthour)
+            GetType7Time = GetType7Time.AddMinutes(ilastminute)
+            Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+            If Date.Compare(GetType7Time, Now) >= 0 Then
+                Exit Do
+            End If
+            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+        Loop
+        tipsclass(itm).isGetType7Time = True
+        Return GetType7Time
+    End Function
+
+    Public Function GetType7LastTime(ByVal typetime As String) As Boolean
+        Dim istip As Boolean = False
+        Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
+        Dim ttime As Date
+        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
+        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
+        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
+        Dim ilastday As Integer
+        Dim ilasthour As Integer
+        Dim ilastminute As Integer
+        ttime = CType(itime & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
+        Do While InStr(t2time, "|") > 0
+            If t2time = Mid$(typetime, InStr(typetime, "|") + 1) Then
+                istip = True
+            Else
+                istip = False
+            End If
+
+            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
+            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
+            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
+            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
+            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
+            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
+            If Mid$(t5time, 1, InStr(t5time, " ") - 1) = "0" Then
+                isType7tip = False
+            Else
+                isType7tip = True
+            End If
+
+            ttime = ttime.AddDays(ilastday)
+            ttime = ttime.AddHours(ilasthour)
+            ttime = ttime.AddMinutes(ilastminute)
+            Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+            If Date.Compare(ttime, Now) >= 0 Then
+                If istip = True Then
+                    Return False
+                Else
+                    ttime = ttime.AddMinutes(0 - ilastminute)
+                    ttime = ttime.AddHours(0 - ilasthour)
+                    ttime = ttime.AddDays(0 - ilastday)
+                    Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+                    Return True
+                End If
+            End If
+            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+        Loop
+        Return True
+    End Function
+
+    Public Function Type7isvalid(ByVal typetime As String) As Boolean
+        Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
+        Dim ttime As Date
+        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim ilastday As Integer
+        Dim ilasthour As Integer
+        Dim ilastminute As Integer
+        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
+        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
+        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
+        ttime = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
+        Do While InStr(t2time, "|") > 0
+            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
+            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
+            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
+            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
+            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
+            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
+            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
+            ttime = ttime.AddDays(ilastday)
+            ttime = ttime.AddHours(ilasthour)
+            ttime = ttime.AddMinutes(ilastminute)
+            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+        Loop
+        If Date.Compare(ttime, Now) < 0 Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    Public Sub ShowHideMenu(ByVal txt As String, ByVal btop As Integer, ByVal istips As Boolean)
+        With Frmmain
+            If .BtnNew.Visible Then
+                If InStr(.BtnNew.Text, txt) Then
+                    .BtnOperation.Top = .Btntips.Top + .Btntips.Height
+                    .BtnSetting.Top = .BtnOperation.Top + .BtnOperation.Height
+                    .Btnabout.Top = .BtnSetting.Top + .BtnSetting.Height
+                    .BtnNew.Visible = Not .BtnNew.Visible
+                    .BtnDel.Visible = .BtnNew.Visible
+                    .BtnChange.Visible = .BtnNew.Visible
+                    .BtnPause.Visible = .BtnNew.Visible
+                    .BtnBackup.Visible = .BtnNew.Visible
+                    .BtnLead.Visible = .BtnNew.Visible
+                    Exit Sub
+                End If
+            Else
+                .BtnNew.Visible = Not .BtnNew.Visible
+                .BtnDel.Visible = .BtnNew.Visible
+                .BtnChange.Visible = .BtnNew.Visible
+                .BtnPause.Visible = .BtnNew.Visible
+                .BtnBackup.Visible = .BtnNew.Visible
+                .BtnLead.Visible = .BtnNew.Visible
+            End If
+            .BtnNew.Top = btop
+            .BtnDel.Top = .BtnNew.Top + .BtnNew.Height
+            .BtnChange.Top = .BtnDel.Top + .BtnDel.Height
+            .BtnPause.Top = .BtnChange.Top + .BtnChange.Height
+            .BtnBackup.Top = .BtnPause.Top + .BtnPause.Height
+            .BtnLead.Top = .BtnBackup.Top + .BtnBackup.Height
+            .BtnNew.Text = "新建" & txt
+            .BtnDel.Text = "删除" & txt
+            .BtnChange.Text = "修改" & txt
+            .BtnPause.Text = "暂停" & txt
+            .BtnBackup.Text = "备份" & txt
+            .BtnLead.Text = "导入" & txt
+            If istips Then
+                .BtnOperation.Top = .BtnLead.Top + .BtnLead.Height
+                .BtnSetting.Top = .BtnOperation.Top + .BtnOperation.Height
+                .Btntips.Focus()
+            Else
+                .BtnOperation.Top = .Btntips.Top + .Btntips.Height
+                .BtnSetting.Top = .BtnLead.Top + .BtnLead.Height
+                .BtnOperation.Focus()
+            End If
+            .Btnabout.Top = .BtnSetting.Top + .BtnSetting.Height
+        End With
+    End Sub
+
+End Module

@@ -1,0 +1,54 @@
+Partial Class Frmset
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lblmusichide As System.Windows.Forms.Label
+    Friend WithEvents Lblmusictype3 As System.Windows.Forms.Label
+    Friend WithEvents Lblmusictype2 As System.Windows.Forms.Label
+    Friend WithEvents Lblmusictype1 As System.Windows.Forms.Label
+    Friend WithEvents LblCircletext As System.Windows.Forms.Label
+    Friend WithEvents Pnlmain As System.Windows.Forms.Panel
+    Friend WithEvents Lbltipstype As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DTTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DTDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbltime As System.Windows.Forms.Label
+    Friend WithEvents Txttipstext As System.Windows.Forms.TextBox
+    Friend WithEvents Lbltipstext As System.Windows.Forms.Label
+    Friend WithEvents Txtname As System.Windows.Forms.TextBox
+    Friend WithEvents Lblname As System.Windows.Forms.Label
+    Friend WithEvents Pnlmusic As System.Windows.Forms.Panel
+    Friend WithEvents Lblmusictype As System.Windows.Forms.Label
+    Friend WithEvents Lblmusictypetext As System.Windows.Forms.Label
+    Friend WithEvents Btnplay As System.Windows.Forms.Button
+    Friend WithEvents Btnmusic As System.Windows.Forms.Button
+    Friend WithEvents CBmusic As System.Windows.Forms.ComboBox
+    Friend WithEvents Lblmusic As System.Windows.Forms.Label
+    Friend WithEvents Pnldefine As System.Windows.Forms.Panel
+    Friend WithEvents TxtDefinetext As System.Windows.Forms.TextBox
+    Friend WithEvents LblDefinetext As System.Windows.Forms.Label
+    Friend WithEvents LblDefineCircletext As System.Windows.Forms.Label
+    Friend WithEvents LblDefineCircleMinute As System.Windows.Forms.Label
+    Friend WithEvents LblDefineCircleHour As System.Windows.Forms.Label
+    Friend WithEvents LblDefineCircleDay As System.Windows.Forms.Label
+    Friend WithEvents TxtDefineCircleMinute As System.Windows.Forms.TextBox
+    Friend WithEvents TxtDefineCircleHour As System.Windows.Forms.TextBox
+    Friend WithEvents TxtDefineCircleDay As System.Windows.Forms.TextBox
+    Friend WithEvents ChkDefineremind As System.Windows.Forms.CheckBox
+    Friend WithEvents LvwDefine As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents BtndefineAdd As System.Windows.Forms.Button
+    Friend WithEvents BtndefineDel As System.Windows.Forms.Button
+    Friend WithEvents Btncancle As System.Windows.Forms.Button
+    Friend WithEvents Btnok As System.Windows.Forms.Button
+    Friend WithEvents BtndefineRevise As System.Windows.Forms.Button
+    Friend WithEvents LblDefineCirclenum As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtDefineCirclenum As System.Windows.Forms.TextBox
+    Friend WithEvents ChkChineseDate As System.Windows.Forms.CheckBox
+    Friend WithEvents CBChineseDay As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnTipsType As System.Windows.Forms.Button
+End Class
