@@ -5,11 +5,6 @@ Public Class FrmTipsEarly
     ''' </summary>
     Dim tm As Integer = 60
 
-    Declare Function CreateRoundRectRgn Lib "gdi32" (ByVal X1 As Integer, ByVal Y1 As Integer, _
-        ByVal X2 As Integer, ByVal Y2 As Integer, _
-        ByVal X3 As Integer, ByVal Y3 As Integer) As Integer
-    Declare Function SetWindowRgn Lib "user32" (ByVal hWnd As Integer, ByVal hRgn As Integer, _
-        ByVal bRedraw As Boolean) As Integer
 
     Dim blnDragging As Boolean = False
     Dim OriginalLocation As Point

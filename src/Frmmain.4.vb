@@ -432,7 +432,7 @@ Partial Public Class Frmmain
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Control.ExitWindows(Control.RestartOptions.Reboot, True)
+        Control.ExitWindows(SystemManager.RestartOptions.Reboot, True)
     End Sub
 
     Private Sub BtnControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOperation.Click

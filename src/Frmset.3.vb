@@ -142,7 +142,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub Frmset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Frmset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Top = Frmmain.Top + 20
         If InStr(osVer.VersionString, "6.1") <> 0 Then
             Left = Frmmain.Left + Frmmain.Width + 5
@@ -318,7 +318,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub Frmset_Move(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Frmset_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
         If FrmCalendar.Visible Then
             FrmCalendar.Top = Top + Pnlmain.Top + CBChineseDay.Top + CBChineseDay.Height + 32
             FrmCalendar.Left = Left + Pnlmain.Left + CBChineseDay.Left + 10
@@ -343,7 +343,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub Frmset_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Frmset_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         If FrmCalendar.Visible Then FrmCalendar.Visible = False
     End Sub
 

@@ -7,14 +7,6 @@ Public Class Frmtips
     Private blnDragging As Boolean = False
     Private OriginalLocation As Point
     Private MoveToPoint As Point
-    <DllImport("gdi32")> _
-    Public Shared Function CreateRoundRectRgn(ByVal X1 As Integer, ByVal Y1 As Integer, ByVal X2 As Integer, ByVal Y2 As Integer, ByVal X3 As Integer, ByVal Y3 As Integer) _
-                As Integer
-    End Function
-    <DllImport("user32")> _
-    Public Shared Function SetWindowRgn(ByVal hWnd As Integer, ByVal hRgn As Integer, ByVal bRedraw As Boolean) _
-             As Integer
-    End Function
     Private Sub Frmtips_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Lbltip.BackColor = Color.Transparent
         LblTiptime.BackColor = Color.Transparent

@@ -6,13 +6,10 @@ Imports System.Text
 Module Playmp3
     Public CmusicName As String
 
-    Public Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrRetumString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) _
-    As Long
     ''' <summary>
     ''' The short path keeps spaces out of the MCI command string. If the lookup fails, GetShortPath
     ''' returns Nothing.
     ''' </summary>
-    Private Declare Function GetShortPathName Lib "kernel32" Alias "GetShortPathNameA" (ByVal lpszLongPath As String, ByVal lpszShortPath As StringBuilder, ByVal cchBuffer As Integer) As Long
     '''''获取源文件的短文件名  
     Private Function GetShortPath(ByVal sPath As String) As String
         Dim Rtn As Long

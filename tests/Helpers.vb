@@ -1,0 +1,108 @@
+Imports Easyintimer
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base of every test class: each test starts with the shipped setting.ini, an empty remind.eit
+''' beside the program, and new default forms.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected ReadOnly Folder As String = Application.StartupPath
+    Protected ReadOnly RemindFile As String = IO.Path.Combine(Application.StartupPath, "remind.eit")
+    Protected ReadOnly SettingFile As String = IO.Path.Combine(Application.StartupPath, "setting.ini")
+
+    Protected Sub New()
+        File.WriteAllText(SettingFile, "[Options]" & vbLf & "Autostart=0" & vbLf & "oldtips=0" & vbLf & "TipStartPosition=1" & vbLf)
+        File.WriteAllText(RemindFile, "[tipstotal]" & vbLf & "total=0" & vbLf)
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            f.Dispose()
+        Next
+        Easyintimer.My.MyProject.Forms.Frmmain = Nothing
+        Easyintimer.My.MyProject.Forms.Frmset = Nothing
+        Easyintimer.My.MyProject.Forms.FrmCalendar = Nothing
+    End Sub
+
+    Protected ReadOnly Property Main As Frmmain
+        Get
+            Return Easyintimer.My.MyProject.Forms.Frmmain
+        End Get
+    End Property
+
+    Protected ReadOnly Property Setform As Frmset
+        Get
+            Return Easyintimer.My.MyProject.Forms.Frmset
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Writes remind.eit: the item lines of each [tipsK] section, K counting from 1.
+    ''' </summary>
+    Protected Sub WriteRemind(ByVal ParamArray items As String())
+        Dim text As String = "[tipstotal]" & vbLf & "total=" & items.Length & vbLf
+        For i As Integer = 0 To items.Length - 1
+            text &= "[tips" & (i + 1) & "]" & vbLf & items(i).Replace("|", vbLf) & vbLf
+        Next
+        File.WriteAllText(RemindFile, text)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the main window as the program does at start (Frmmain_Load).
+    ''' </summary>
+    Protected Sub StartProgram()
+        Main.Show()
+        Application.DoEvents()
+    End Sub
+
+    Protected Function Ini(ByVal section As String, ByVal key As String, Optional ByVal file As String = Nothing) As String
+        Return base.GetINI(section, key, "", If(file, RemindFile))
+    End Function
+
+    Protected Function Rows(ByVal list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & "|" & r.SubItems(2).Text & "|" & r.SubItems(3).Text).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Runs action and closes each message box it shows; returns their texts.
+    ''' </summary>
+    Protected Function MessagesOf(ByVal action As Action) As Collections.Generic.List(Of String)
+        Dim texts As New Collections.Generic.List(Of String)
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                        If f.GetType.Name = "MessageBoxForm" Then
+                                            Dim field As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                            texts.Add(CStr(field.GetValue(f)))
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            action()
+        Finally
+            closer.Stop()
+            closer.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Pumps messages until a form of type T is open, for at most the given seconds.
+    ''' </summary>
+    Protected Function WaitForForm(Of T As Form)(ByVal seconds As Integer) As T
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do While Now < deadline
+            Application.DoEvents()
+            Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+            If f IsNot Nothing Then Return f
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Nothing
+    End Function
+End Class
