@@ -1432,7 +1432,7 @@ Partial Class Frmset
         Me.BtmHoliday.Text = "法定节假日"
         Me.FD.Filter = "mp3 files|*.mp3"
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(784, 360)
