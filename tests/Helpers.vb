@@ -14,12 +14,28 @@ Public MustInherit Class ProgramTest
     Protected ReadOnly RemindFile As String = IO.Path.Combine(Application.StartupPath, "remind.eit")
     Protected ReadOnly SettingFile As String = IO.Path.Combine(Application.StartupPath, "setting.ini")
 
+    ''' <summary>
+    ''' The texts of the message boxes shown during the test; each is closed as soon as it shows.
+    ''' </summary>
+    Protected ReadOnly Messages As New Collections.Generic.List(Of String)
+    Private WithEvents Closer As New Timer With {.Interval = 50, .Enabled = True}
+
+    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            If f.GetType.Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
     Protected Sub New()
         File.WriteAllText(SettingFile, "[Options]" & vbLf & "Autostart=0" & vbLf & "oldtips=0" & vbLf & "TipStartPosition=1" & vbLf)
         File.WriteAllText(RemindFile, "[tipstotal]" & vbLf & "total=0" & vbLf)
     End Sub
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Closer.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
             f.Dispose()
         Next
@@ -65,31 +81,6 @@ Public MustInherit Class ProgramTest
 
     Protected Function Rows(ByVal list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & "|" & r.SubItems(2).Text & "|" & r.SubItems(3).Text).ToArray
-    End Function
-
-    ''' <summary>
-    ''' Runs action and closes each message box it shows; returns their texts.
-    ''' </summary>
-    Protected Function MessagesOf(ByVal action As Action) As Collections.Generic.List(Of String)
-        Dim texts As New Collections.Generic.List(Of String)
-        Dim closer As New Timer With {.Interval = 50}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                        If f.GetType.Name = "MessageBoxForm" Then
-                                            Dim field As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                            texts.Add(CStr(field.GetValue(f)))
-                                            f.Close()
-                                        End If
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            action()
-        Finally
-            closer.Stop()
-            closer.Dispose()
-        End Try
-        Return texts
     End Function
 
     ''' <summary>
