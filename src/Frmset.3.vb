@@ -325,7 +325,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub CBChineseDay_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CBChineseDay.MouseClick
+    Private Sub CBChineseDay_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CBChineseDay.MouseDown
         If Not FrmCalendar.Visible Then
             ' FrmCalendar is a separate form, so its screen position is the sum of this form's
             ' position, the panel offset and the combo box position. This places it just under the

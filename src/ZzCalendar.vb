@@ -1,14 +1,59 @@
 Imports System.Globalization
 Namespace Global.calendar
     ''' <summary>
-    ''' Month grid for picking a day, with the lunar date conversions and the holiday arrangement of
+    ''' Month grid for picking a day (the framework's MonthCalendar draws no days under Mono), with the lunar date conversions and the holiday arrangement of
     ''' holiday.ini (one section per year, key MM/dd, value 休 for a day off or 班 for a make-up
     ''' workday).
     ''' Lunar dates come in two forms: the display form "2026年冬月初八" (闰 before a leap month) and
     ''' the numeric form "2026/11/08", where a leap month takes the number of the month it repeats.
     ''' </summary>
     Public Class ZzCalendar
-        Inherits MonthCalendar
+        Inherits UserControl
+
+        Public Event DateSelected As DateRangeEventHandler
+        Private Month As Date
+        Private WithEvents LblPrevious As New Label With {.Text = "<", .Size = New Size(26, 20), .TextAlign = ContentAlignment.MiddleCenter}
+        Private WithEvents LblNext As New Label With {.Text = ">", .Size = New Size(26, 20), .Location = New Point(156, 0), .TextAlign = ContentAlignment.MiddleCenter}
+        Private LblMonth As New Label With {.Size = New Size(130, 20), .Location = New Point(26, 0), .TextAlign = ContentAlignment.MiddleCenter}
+        Private Days(41) As Label
+
+        Public Sub New()
+            Size = New Size(182, 140)
+            BackColor = SystemColors.Window
+            Controls.AddRange({LblPrevious, LblMonth, LblNext})
+            For i As Integer = 0 To 41
+                Days(i) = New Label With {.Size = New Size(26, 20), .Location = New Point((i Mod 7) * 26, 20 + (i \ 7) * 20), .TextAlign = ContentAlignment.MiddleCenter}
+                AddHandler Days(i).Click, AddressOf Day_Click
+                Controls.Add(Days(i))
+            Next
+            SetCalendar(Today)
+        End Sub
+
+        '显示 d 所在的月，选中 d
+        Public Sub SetCalendar(ByVal d As Date)
+            Month = New Date(d.Year, d.Month, 1)
+            LblMonth.Text = Month.ToString("yyyy年M月")
+            Dim first As Date = Month.AddDays(-Month.DayOfWeek)
+            For i As Integer = 0 To 41
+                Days(i).Tag = first.AddDays(i)
+                Days(i).Text = first.AddDays(i).Day
+                Days(i).ForeColor = If(first.AddDays(i).Month = Month.Month, SystemColors.WindowText, SystemColors.GrayText)
+                Days(i).BackColor = If(first.AddDays(i) = d.Date, SystemColors.Highlight, SystemColors.Window)
+            Next
+        End Sub
+
+        Private Sub LblPrevious_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LblPrevious.Click
+            SetCalendar(Month.AddMonths(-1))
+        End Sub
+
+        Private Sub LblNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LblNext.Click
+            SetCalendar(Month.AddMonths(1))
+        End Sub
+
+        Private Sub Day_Click(ByVal sender As Object, ByVal e As EventArgs)
+            SetCalendar(sender.Tag)
+            RaiseEvent DateSelected(Me, New DateRangeEventArgs(sender.Tag, sender.Tag))
+        End Sub
 
         Private Shared Lunar As New ChineseLunisolarCalendar
         Private Shared MonthNames() As String = {"", "正", "二", "三", "四", "五", "六", "七", "八", "九", "十", "冬", "腊"}
@@ -96,10 +141,6 @@ Namespace Global.calendar
             Dim parts() As String = text.Split("/")
             Return ToGregorian(CInt(parts(0)), CInt(parts(1)), CInt(parts(2)), False)
         End Function
-
-        Public Sub SetCalendar(ByVal d As Date)
-            SetDate(d)
-        End Sub
 
         Public Function isWeekends(ByVal d As Date) As Boolean
             Return d.DayOfWeek = DayOfWeek.Saturday Or d.DayOfWeek = DayOfWeek.Sunday
