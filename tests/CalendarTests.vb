@@ -1,0 +1,71 @@
+Imports Easyintimer
+Imports System.Reflection
+
+''' <summary>
+''' Job 4 and the day filters: the lunar calendar pop-up, the conversions and the holiday rules.
+''' </summary>
+Public Class CalendarTests
+    Inherits ProgramTest
+
+    Private Shared Sub Raise(ByVal target As Windows.Forms.Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Windows.Forms.Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    <Fact>
+    Public Sub LunarDayPickedInThePopupIsSavedInNumericFormAndReadBack()
+        StartProgram()
+        Main.BtnNew.PerformClick()
+        Setform.ChkChineseDate.Checked = True
+        Raise(Setform.CBChineseDay, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Dim popup As FrmCalendar = Easyintimer.My.MyProject.Forms.FrmCalendar
+        Assert.True(popup.Visible)
+        Dim picked As New Date(Today.AddMonths(1).Year, Today.AddMonths(1).Month, 15)
+        Raise(popup.Cdr.Controls.OfType(Of Label).First(Function(l) l.Text = ">"), "OnClick", EventArgs.Empty)
+        Raise(popup.Cdr.Controls.OfType(Of Label).First(Function(l) picked.Equals(l.Tag)), "OnClick", EventArgs.Empty)
+
+        Assert.False(popup.Visible)
+        Assert.Equal(popup.Cdr.GetChineseDateTime(picked, 0), Setform.CBChineseDay.Text)
+        Setform.Txtname.Text = "农历"
+        Setform.CBmusic.SelectedIndex = 0
+        Setform.Btnok.PerformClick()
+        Dim numeric As String = popup.Cdr.ChineseDayNumberorNormal(popup.Cdr.GetChineseDateTime(picked, 0), 0)
+        Assert.Equal(numeric & " " & Setform.DTTime.Value.ToString("HH:mm"), Ini("tips1", "tipstime"))
+        Assert.Equal("1", Ini("tips1", "isLunarCalendar"))
+
+        setfrmset.SetFrmsetSetting(0)
+        Assert.Equal(picked, Setform.DTDate.Value.Date)
+        Assert.Equal("有效", Main.Lvw.Items(0).SubItems(3).Text)
+    End Sub
+
+    <Theory>
+    <InlineData("2026-12-16", "2026年冬月初八", "2026/11/08")>
+    <InlineData("2027-02-05", "2026年腊月廿九", "2026/12/29")>
+    <InlineData("2027-02-06", "2027年正月初一", "2027/01/01")>
+    <InlineData("2025-07-25", "2025年闰六月初一", "2025/06/01")>
+    Public Sub LunarConversionsGoBothWays(ByVal day As String, ByVal display As String, ByVal numeric As String)
+        Dim cdr As calendar.ZzCalendar = Easyintimer.My.MyProject.Forms.FrmCalendar.Cdr
+        Assert.Equal(display, cdr.GetChineseDateTime(CDate(day), 0))
+        Assert.Equal(numeric, cdr.ChineseDayNumberorNormal(display, 0))
+        Assert.Equal(CDate(day), cdr.CtoGDay(display))
+        Assert.Equal(display.Replace("闰", ""), cdr.ChineseDayNumberorNormal(numeric, 1))
+        ' The numeric form of a leap month's day resolves to the regular month.
+        Assert.Equal(If(display.Contains("闰"), CDate("2025-06-25"), CDate(day)), cdr.CtoGDay2(numeric))
+    End Sub
+
+    <Fact>
+    Public Sub ModesGiveTheYearTheDayAndTheMonthDayThatTheSchedulesMatch()
+        Dim cdr As calendar.ZzCalendar = Easyintimer.My.MyProject.Forms.FrmCalendar.Cdr
+        Assert.Equal("2026", cdr.GetChineseDateTime(CDate("2026-12-16"), 1))
+        Assert.Equal("8", cdr.GetChineseDateTime(CDate("2026-12-16"), 6))
+        Assert.Equal("11/08", cdr.GetChineseDateTime(CDate("2026-12-16"), 7))
+    End Sub
+
+    <Fact>
+    Public Sub HolidayArrangementDecidesWorkdaysAndDaysOff()
+        Dim cdr As calendar.ZzCalendar = Easyintimer.My.MyProject.Forms.FrmCalendar.Cdr
+        Dim dayOff As Date = CDate("2026-10-01"), makeUp As Date = CDate("2026-02-14"), sunday As Date = CDate("2026-03-01")
+        Assert.Equal({True, False, False, False}, {cdr.isLawHoliday(dayOff), cdr.isWorkday(dayOff), cdr.isWeekends(dayOff), cdr.isExtraWorkday(dayOff)})
+        Assert.Equal({False, True, True, True}, {cdr.isLawHoliday(makeUp), cdr.isWorkday(makeUp), cdr.isWeekends(makeUp), cdr.isExtraWorkday(makeUp)})
+        Assert.Equal({False, False, True, False}, {cdr.isLawHoliday(sunday), cdr.isWorkday(sunday), cdr.isWeekends(sunday), cdr.isExtraWorkday(sunday)})
+    End Sub
+End Class
