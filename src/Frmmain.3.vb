@@ -371,7 +371,7 @@ Partial Public Class Frmmain
                     ttipstime = tipsclass(tipnum(i)).tipstime
                     frmtip(i).LblTiptime.Text = ttipstime
                     frmtip(i).TxtTip.Text = tipsclass(tipnum(i)).name
-                    frmtip(i).TxtTiptext.Text = tipsclass(tipnum(i)).tipstext
+                    frmtip(i).TxtTiptext.Text = If(tipsclass(tipnum(i)).tipstype = 7, Type7tiptext, tipsclass(tipnum(i)).tipstext)
                     ' Music type "3" plays nothing. Type "1" also enables TimerMusic before
                     ' playback starts.
                     If tipsclass(tipnum(i)).tipsmusictype <> "3" Then

@@ -1211,6 +1211,7 @@ Module setfrmset
     ''' the reminder layout; any other sort uses the operation layout.
     ''' </summary>
     Public Sub SetFrmsetSetting(ByVal Selectitem As Integer)
+        isnew = False
         Frmset.Top = Frmmain.Top + 20
         ' Places the window beside Frmmain, with a 5-pixel gap when the OS version string contains
         ' "6.1".

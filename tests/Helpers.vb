@@ -1,7 +1,7 @@
 Imports Easyintimer
 Imports System.Reflection
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
 
 ''' <summary>
 ''' Base of every test class: each test starts with the shipped setting.ini, an empty remind.eit
@@ -19,12 +19,24 @@ Public MustInherit Class ProgramTest
     ''' </summary>
     Protected ReadOnly Messages As New Collections.Generic.List(Of String)
     Private WithEvents Closer As New Timer With {.Interval = 50, .Enabled = True}
+    ''' <summary>
+    ''' The path a file dialog is answered with.
+    ''' </summary>
+    Protected DialogPath As String
 
     Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
             If f.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.Close()
+            ElseIf f.GetType.Name = "DialogForm" Then
+                Dim all As New Collections.Generic.List(Of Windows.Forms.Control) From {f}
+                For i As Integer = 0 To Integer.MaxValue
+                    If i = all.Count Then Exit For
+                    all.AddRange(all(i).Controls.Cast(Of Windows.Forms.Control))
+                Next
+                all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = DialogPath
+                f.AcceptButton.PerformClick()
             End If
         Next
     End Sub
