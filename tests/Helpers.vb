@@ -69,12 +69,13 @@ Public MustInherit Class ProgramTest
     End Property
 
     ''' <summary>
-    ''' Writes remind.eit: the item lines of each [tipsK] section, K counting from 1.
+    ''' Writes remind.eit: the "|"-separated key=value lines of each [tipsK] section, K counting
+    ''' from 1.
     ''' </summary>
     Protected Sub WriteRemind(ByVal ParamArray items As String())
         Dim text As String = "[tipstotal]" & vbLf & "total=" & items.Length & vbLf
         For i As Integer = 0 To items.Length - 1
-            text &= "[tips" & (i + 1) & "]" & vbLf & items(i).Replace("|", vbLf) & vbLf
+            text &= "[tips" & (i + 1) & "]" & vbLf & System.Text.RegularExpressions.Regex.Replace(items(i), "\|(?=\w+=)", vbLf) & vbLf
         Next
         File.WriteAllText(RemindFile, text)
     End Sub
