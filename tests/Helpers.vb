@@ -42,6 +42,9 @@ Public MustInherit Class ProgramTest
     End Sub
 
     Protected Sub New()
+        ' The values a fresh start of the program has.
+        istipsLvwChoose = True
+        isnew = False
         File.WriteAllText(SettingFile, "[Options]" & vbLf & "Autostart=0" & vbLf & "oldtips=0" & vbLf & "TipStartPosition=1" & vbLf)
         File.WriteAllText(RemindFile, "[tipstotal]" & vbLf & "total=0" & vbLf)
     End Sub
