@@ -1,9 +1,9 @@
 Imports System.Globalization
 Namespace Global.calendar
     ''' <summary>
-    ''' Month grid for picking a day (the framework's MonthCalendar draws no days under Mono), with the lunar date conversions and the holiday arrangement of
-    ''' holiday.ini (one section per year, key MM/dd, value 休 for a day off or 班 for a make-up
-    ''' workday).
+    ''' Month grid for picking a day (the framework's MonthCalendar draws no days under Mono), with
+    ''' the lunar date conversions and the holiday arrangement of holiday.ini (one section per year,
+    ''' key MM/dd, value 休 for a day off or 班 for a make-up workday).
     ''' Lunar dates come in two forms: the display form "2026年冬月初八" (闰 before a leap month) and
     ''' the numeric form "2026/11/08", where a leap month takes the number of the month it repeats.
     ''' </summary>
@@ -57,16 +57,12 @@ Namespace Global.calendar
 
         Private Shared Lunar As New ChineseLunisolarCalendar
         Private Shared MonthNames() As String = {"", "正", "二", "三", "四", "五", "六", "七", "八", "九", "十", "冬", "腊"}
-        Private Shared DayNames() As String = {"初", "十", "廿", "三"}
-        Private Shared Digits() As String = {"", "一", "二", "三", "四", "五", "六", "七", "八", "九", "十"}
+        Private Shared DayNames() As String = {"初", "十", "廿"}
+        Private Shared Digits() As String = {"", "一", "二", "三", "四", "五", "六", "七", "八", "九"}
 
         Private Shared Function DayName(ByVal day As Integer) As String
-            Select Case day
-                Case 10, 20, 30
-                    Return If(day = 10, "初十", If(day = 20, "二十", "三十"))
-                Case Else
-                    Return DayNames(day \ 10) & Digits(day Mod 10)
-            End Select
+            If day Mod 10 = 0 Then Return Choose(day \ 10, "初十", "二十", "三十")
+            Return DayNames(day \ 10) & Digits(day Mod 10)
         End Function
 
         '农历年、月（闰月为重复之月）、日，是否闰月
