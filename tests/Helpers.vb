@@ -10,7 +10,6 @@ Imports System.Reflection
 Public MustInherit Class ProgramTest
     Implements IDisposable
 
-    Protected ReadOnly Folder As String = Application.StartupPath
     Protected ReadOnly RemindFile As String = IO.Path.Combine(Application.StartupPath, "remind.eit")
     Protected ReadOnly SettingFile As String = IO.Path.Combine(Application.StartupPath, "setting.ini")
 
@@ -97,19 +96,5 @@ Public MustInherit Class ProgramTest
 
     Protected Function Rows(ByVal list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & "|" & r.SubItems(2).Text & "|" & r.SubItems(3).Text).ToArray
-    End Function
-
-    ''' <summary>
-    ''' Pumps messages until a form of type T is open, for at most the given seconds.
-    ''' </summary>
-    Protected Function WaitForForm(Of T As Form)(ByVal seconds As Integer) As T
-        Dim deadline As Date = Now.AddSeconds(seconds)
-        Do While Now < deadline
-            Application.DoEvents()
-            Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
-            If f IsNot Nothing Then Return f
-            Threading.Thread.Sleep(20)
-        Loop
-        Return Nothing
     End Function
 End Class
