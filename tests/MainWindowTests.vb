@@ -9,9 +9,11 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub SettingsAreSavedAtOnceAndReadAtTheNextStart()
+        Dim run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         StartProgram()
         Main.BtnSetting.PerformClick()
         Main.ChkAutoload.Checked = True
+        Assert.Equal(Application.StartupPath & "\Easyintimer.exe", run.GetValue("Easyintimer"))
         Main.Chkoldtips.Checked = True
         Main.CbTipStartPosition.SelectedIndex = 3
         Assert.Equal({"1", "1", "4"}, {Ini("Options", "Autostart", SettingFile), Ini("Options", "oldtips", SettingFile), Ini("Options", "TipStartPosition", SettingFile)})
@@ -20,6 +22,8 @@ Public Class MainWindowTests
         StartProgram()
         Assert.Equal({True, True, True}, {Main.ChkAutoload.Checked, Main.mnuAutoStart.Checked, Main.Chkoldtips.Checked})
         Assert.Equal(3, Main.CbTipStartPosition.SelectedIndex)
+        Main.mnuAutoStart.PerformClick()
+        Assert.Equal({False, False}, {Main.ChkAutoload.Checked, run.GetValueNames.Contains("Easyintimer")})
     End Sub
 
     <Fact>
