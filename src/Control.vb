@@ -12,7 +12,7 @@ Module Control
                 Case 1 '定时打开
                     OpenExeOrFile(.OperationsCommand, .OperationsCommandArg)
                 Case 2 '定时关闭
-                    str = .OperationsCommand.Substring(InStrRev(.OperationsCommand, "\"))
+                    str = IO.Path.GetFileName(.OperationsCommand)
                     If InStr(str, ".") > 0 Then
                         str = str.Substring(0, InStr(str, ".") - 1)
                     End If

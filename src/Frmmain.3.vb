@@ -344,9 +344,10 @@ Partial Public Class Frmmain
                             Else
                                 If tipsclass(i).GetType7Time = UseNow.ToString("yyyy/MM/dd HH:mm:ss") Then
                                     tipsclass(i).isGetType7Time = False
-                                    ' Only tipssort 1 is collected for type 7. Other sorts of this
-                                    ' type produce neither a popup nor an operation.
-                                    If tipsclass(i).tipssort = 1 Then
+                                    ' Only tipssort 1 is collected for type 7, and only when the
+                                    ' due rule is set to 提醒. Other sorts of this type produce
+                                    ' neither a popup nor an operation.
+                                    If tipsclass(i).tipssort = 1 And tipsclass(i).isType7tip Then
                                         If tipnum(0) = -1 Then
                                             tipnum(0) = i
                                         Else
@@ -371,7 +372,7 @@ Partial Public Class Frmmain
                     ttipstime = tipsclass(tipnum(i)).tipstime
                     frmtip(i).LblTiptime.Text = ttipstime
                     frmtip(i).TxtTip.Text = tipsclass(tipnum(i)).name
-                    frmtip(i).TxtTiptext.Text = If(tipsclass(tipnum(i)).tipstype = 7, Type7tiptext, tipsclass(tipnum(i)).tipstext)
+                    frmtip(i).TxtTiptext.Text = If(tipsclass(tipnum(i)).tipstype = 7, tipsclass(tipnum(i)).Type7tiptext, tipsclass(tipnum(i)).tipstext)
                     ' Music type "3" plays nothing. Type "1" also enables TimerMusic before
                     ' playback starts.
                     If tipsclass(tipnum(i)).tipsmusictype <> "3" Then

@@ -567,11 +567,10 @@ Partial Public Class Frmset
                     OpenExeOrFile(TxtChooseApp.Text, TxtOpenAppArg.Text)
                 End If
             Case LblCloseApp.Text
-                ' Gets the process name from the chosen path. InStrRev returns the 1-based
-                ' position of the last backslash, which as a 0-based Substring start also drops
-                ' the backslash: "C:\Tools\app.exe" gives "app.exe". A path without a backslash
-                ' gives 0 and keeps the whole text.
-                str = TxtChooseApp.Text.Substring(InStrRev(TxtChooseApp.Text, "\"))
+                ' Gets the process name from the last part of the chosen path, in this
+                ' platform's form: "C:\Tools\app.exe" (Windows) or "/opt/tools/app.exe" gives
+                ' "app.exe".
+                str = IO.Path.GetFileName(TxtChooseApp.Text)
                 ' The name is cut at the first dot, so "app.exe" becomes "app" and "my.tool.exe"
                 ' becomes "my".
                 If InStr(str, ".") > 0 Then

@@ -1105,6 +1105,8 @@ Module base
             t2time = Mid$(t2time, InStr(t2time, "|") + 1)
         Loop
         tipsclass(itm).isGetType7Time = True
+        tipsclass(itm).isType7tip = isType7tip
+        tipsclass(itm).Type7tiptext = Type7tiptext
         Return GetType7Time
     End Function
 

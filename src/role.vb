@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Public Class tips
     Public tipssort As Integer '事项序号
     Public name As String      '事件名字
-    Public tipstext As String  '事件内容
+    Public tipstext As String = ""  '事件内容
     Public tipstime As String  '提醒时间
     Public tipsfoward As Integer '提前多少分钟通知
     Public isvalid As String   '人物是否有效
@@ -14,6 +14,8 @@ Public Class tips
     Public GetType6Time As String  '事件动作类型为6时，网络时间URL
     Public isGetType7Time As Boolean  '事件动作类型为7时，是否读取网上时间
     Public GetType7Time As String  '事件动作类型为7时，网络时间完整URL
+    Public isType7tip As Boolean  '事件动作类型为7时，下次规则是否提醒
+    Public Type7tiptext As String  '事件动作类型为7时，下次规则的内容
     Public OperationsCommand As String  '事件动作命令行
     Public OperationsCommandArg As String  '事件动作命令行
     Public OperationsTipsEarly As Boolean

@@ -928,7 +928,7 @@ Module setfrmset
             If .chkday28.Checked Then Addtext += "28/"
             If .chkday29.Checked Then Addtext += "29/"
             If .chkday30.Checked Then Addtext += "30/"
-            If .chkday31.Checked Then Addtext += "31/"
+            If .chkday31.Checked And Not .ChkChineseDate.Checked Then Addtext += "31/"
             ' When nothing is checked this sets isselect False and reaches End Function without a
             ' Return, so the result is Nothing. Callers only use the text after seeing isselect
             ' still True.

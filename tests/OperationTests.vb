@@ -64,7 +64,7 @@ Public Class OperationTests
         File.Copy("/bin/sleep", copy, True)
         Dim sleeper As Process = Process.Start(copy, "30")
         Threading.Thread.Sleep(200)
-        LoadOperation("Operationstype=2|OperationsTipsEarly=0|OperationsCommand=C:\Tools\eitsleeper.exe")
+        LoadOperation("Operationstype=2|OperationsTipsEarly=0|OperationsCommand=" & copy)
         Control.OperationStart(0)
         Assert.True(sleeper.WaitForExit(5000))
     End Sub

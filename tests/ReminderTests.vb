@@ -70,7 +70,7 @@ Public Class ReminderTests
 
     <Fact>
     Public Sub EditShowsAMonthlyItemAndSavesTheChangedDays()
-        WriteRemind("tipssort=1|name=房租|tipstext=交|tipstime=每月/1/15/ 09:00|isvalid=有效|tipstype=4|tipsmusic=一生所爱.mp3|tipsmusictype=2")
+        WriteRemind("tipssort=1|name=房租|tipstext=|tipstime=每月/1/15/ 09:00|isvalid=有效|tipstype=4|tipsmusic=一生所爱.mp3|tipsmusictype=2")
         StartProgram()
         Main.Lvw.Items(0).Selected = True
         Main.BtnChange.PerformClick()
@@ -80,9 +80,11 @@ Public Class ReminderTests
 
         Setform.chkday15.Checked = False
         Setform.chkday20.Checked = True
+        Setform.Txttipstext.Text = "交"
         Setform.Btnok.PerformClick()
         Assert.Equal({"房租|每月/1/20/ 09:00|有效"}, Rows(Main.Lvw))
-        Assert.Equal("每月/1/20/ 09:00", Ini("tips1", "tipstime"))
+        Assert.Equal("交", Main.Lvw.Items(0).SubItems(4).Text)
+        Assert.Equal({"每月/1/20/ 09:00", "交"}, {Ini("tips1", "tipstime"), Ini("tips1", "tipstext")})
     End Sub
 
     <Fact>

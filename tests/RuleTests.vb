@@ -21,8 +21,10 @@ Public Class RuleTests
         Main.Lvw.Items(0).Selected = False
         Main.Lvw.Items(1).Selected = True
         setfrmset.SetFrmsetSetting(1)
+        ' With 农历 ticked the day-31 box is hidden and does not count, even when pressed.
+        Setform.ChkChineseDate.Checked = True
         For Each day As CheckBox In Setform.Pnlday.Controls.OfType(Of CheckBox)
-            day.Checked = False
+            day.Checked = day Is Setform.chkday31
         Next
         setfrmset.ChangeSet(Main.Lvw, 1)
         Assert.Equal({True, True, False}, {Setform.chkday3.Checked, Setform.chkday9.Checked, Setform.chkday1.Checked})

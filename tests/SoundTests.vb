@@ -15,14 +15,16 @@ Public Class SoundTests
             If Now.Second > 55 Then Threading.Thread.Sleep(6000)
             Dim due As String = "每天" & Now.AddMinutes(1).ToString("HH:mm")
             WriteRemind("tipssort=1|name=喝水|tipstext=一杯|tipstime=" & due & "|isvalid=有效|tipstype=2|tipsmusic=一生所爱.mp3|tipsmusictype=1",
-                        "tipssort=1|name=疗程|tipstext=|tipstime=" & Now.ToString("yyyy/MM/dd|1分 HH:mm") & " 1 复查||isvalid=有效|tipstype=7|tipsmusic=一生所爱.mp3|tipsmusictype=3")
+                        "tipssort=1|name=疗程|tipstext=|tipstime=" & Now.ToString("yyyy/MM/dd|1分 HH:mm") & " 1 复查||isvalid=有效|tipstype=7|tipsmusic=一生所爱.mp3|tipsmusictype=3",
+                        "tipssort=1|name=静默|tipstext=|tipstime=" & Now.ToString("yyyy/MM/dd|1分 HH:mm") & " 0 不提||isvalid=有效|tipstype=7|tipsmusic=一生所爱.mp3|tipsmusictype=3")
             StartProgram()
             Dim deadline As Date = Now.AddSeconds(65)
-            Do Until Application.OpenForms.OfType(Of Frmtips).Count = 2 Or Now > deadline
+            Do Until Application.OpenForms.OfType(Of Frmtips).Count >= 2 Or Now > deadline
                 Application.DoEvents()
                 Threading.Thread.Sleep(20)
             Loop
-            ' A custom rule shows its own text.
+            ' A custom rule shows its own text; a rule set to 否 shows nothing.
+            Assert.DoesNotContain(Application.OpenForms.OfType(Of Frmtips), Function(f) f.TxtTip.Text = "静默")
             Assert.Equal("复查", Application.OpenForms.OfType(Of Frmtips).Single(Function(f) f.TxtTip.Text = "疗程").TxtTiptext.Text)
             Dim tip As Frmtips = Application.OpenForms.OfType(Of Frmtips).FirstOrDefault(Function(f) f.TxtTip.Text = "喝水")
 
