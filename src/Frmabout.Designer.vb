@@ -175,7 +175,7 @@ Partial Class Frmabout
         Me.Name = "Frmabout"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "关于轻松记（Easyintimer）"
         Me.TopMost = True
         CType(Me.Picname, System.ComponentModel.ISupportInitialize).EndInit()

@@ -264,6 +264,7 @@ Partial Public Class Frmmain
             Dim instance2 As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
             If instance2.Length > 1 Then
                 MessageBox.Show("程序已经打开，请勿重复运行！")
+                NotifyIcon1.Dispose()
                 Application.Exit()
                 Exit Sub
             End If
@@ -292,9 +293,11 @@ Partial Public Class Frmmain
 
 
     Private Sub PicClose_Click(sender As System.Object, e As System.EventArgs) Handles PicClose.Click
-        ' Both exit paths run delall and remove tmpfile before ending the application.
+        ' Both exit paths run delall and remove tmpfile and the tray icon before ending the
+        ' application.
         delall()
         delFlie(tmpfile)
+        NotifyIcon1.Dispose()
         Application.Exit()
     End Sub
 
@@ -326,6 +329,7 @@ Partial Public Class Frmmain
     Private Sub 退出ToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click
         delall()
         delFlie(tmpfile)
+        NotifyIcon1.Dispose()
         Application.Exit()
     End Sub
 

@@ -285,7 +285,7 @@ Partial Class Frmmain
         'LblSoftName
         '
         Me.LblSoftName.AutoSize = True
-        Me.LblSoftName.ForeColor = System.Drawing.Color.Transparent
+        Me.LblSoftName.ForeColor = System.Drawing.Color.White
         Me.LblSoftName.Location = New System.Drawing.Point(6, 23)
         Me.LblSoftName.Name = "LblSoftName"
         Me.LblSoftName.Size = New System.Drawing.Size(143, 12)
