@@ -293,7 +293,7 @@ Partial Public Class Frmmain
 
 
     Private Sub PicClose_Click(sender As System.Object, e As System.EventArgs) Handles PicClose.Click
-        ' Both exit paths run delall and remove tmpfile and the tray icon before ending the
+        ' Both exit paths run delall, remove tmpfile and dispose the tray icon before ending the
         ' application.
         delall()
         delFlie(tmpfile)
