@@ -13,8 +13,8 @@ Module Control
                     OpenExeOrFile(.OperationsCommand, .OperationsCommandArg)
                 Case 2 '定时关闭
                     str = IO.Path.GetFileName(.OperationsCommand)
-                    If InStr(str, ".") > 0 Then
-                        str = str.Substring(0, InStr(str, ".") - 1)
+                    If InStrRev(str, ".") > 0 Then
+                        str = str.Substring(0, InStrRev(str, ".") - 1)
                     End If
                     KillChoosedProcess(str)
                 Case 3 '关机

@@ -17,6 +17,9 @@ Partial Public Class Frmmain
         ' From here on, a statement that raises is skipped and execution goes on with the next
         ' one, so a bad tipstime does not end the whole scan.
         On Error Resume Next
+        ' A condition that raises would resume inside Then, so the one-off checks work out isDue
+        ' first; it stays False when the time text cannot be read.
+        Dim isDue As Boolean
         ' This sentinel name in the first slot means no reminders are loaded.
         If tipsclass(0).name = "$&NoOneTipsNow&$" Then Exit Sub
 
@@ -30,7 +33,9 @@ Partial Public Class Frmmain
                                 ' Times are compared as text. "HH:mm" plus ":00" against
                                 ' "HH:mm:ss" orders correctly only because both are zero-padded
                                 ' and fixed width, e.g. "08:30:00" < "09:15:42".
-                                If tipsclass(i).isvalid <> "暂停" And FrmCalendar.Cdr.CtoGDay2(tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1)).ToString("yyyy/MM/dd") = Now.ToString("yyyy/MM/dd") And tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) & ":00" < Now.ToString("HH:mm:ss") Then
+                                isDue = False
+                                isDue = tipsclass(i).isvalid <> "暂停" And FrmCalendar.Cdr.CtoGDay2(tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1)).ToString("yyyy/MM/dd") = Now.ToString("yyyy/MM/dd") And tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) & ":00" < Now.ToString("HH:mm:ss")
+                                If isDue Then
                                     If tipnum(0) = -1 Then
                                         tipnum(0) = i
                                     Else
@@ -44,7 +49,9 @@ Partial Public Class Frmmain
                                 ' InStr is 1-based, so InStr - 1 is the length of the date part
                                 ' before the space, and Substring(InStr) starts just after the
                                 ' space.
-                                If tipsclass(i).isvalid <> "暂停" And tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1) = Now.ToString("yyyy/MM/dd") And tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) & ":00" < Now.ToString("HH:mm:ss") Then
+                                isDue = False
+                                isDue = tipsclass(i).isvalid <> "暂停" And tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1) = Now.ToString("yyyy/MM/dd") And tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) & ":00" < Now.ToString("HH:mm:ss")
+                                If isDue Then
                                     If tipnum(0) = -1 Then
                                         tipnum(0) = i
                                     Else
@@ -282,12 +289,13 @@ Partial Public Class Frmmain
             If Chkoldtips.Checked = True Then '读取遗留提醒
                 ShowTodayPastTips()
             End If
-            Timer.Enabled = True
-            ShowHideMenu("提醒", Btntips.Top + Btntips.Height, True)
 
         Catch ex As Exception
-
+            MsgBox("读取提醒文件错误：" & ex.Message)
         End Try
+        ' What was read before an error still fires, so the Timer and the menu start either way.
+        Timer.Enabled = True
+        ShowHideMenu("提醒", Btntips.Top + Btntips.Height, True)
 
     End Sub
 
@@ -346,12 +354,14 @@ Partial Public Class Frmmain
             ' written.
             On Error Resume Next
             lvReg.SetValue(Application.ProductName, Application.StartupPath & "\" & Application.ProductName & ".exe")
+            lvReg.Close()
             WriteINI("Options", "Autostart", "1", Application.StartupPath & "\setting.ini")
         Else
             Dim lvReg As RegistryKey
             lvReg = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             On Error Resume Next
             lvReg.DeleteValue(Application.ProductName)
+            lvReg.Close()
             WriteINI("Options", "Autostart", "0", Application.StartupPath & "\setting.ini")
         End If
         ' Keeps the checkbox in step with the menu item.

@@ -29,6 +29,7 @@ Partial Public Class Frmmain
         ' 0.
         If tipsclass(0).name <> "$&NoOneTipsNow&$" Then
             Dim i As Integer
+            Dim isDue As Boolean
             For i = 0 To tipsclass.Count - 1
                 ' Reminders whose isvalid is "暂停" are skipped, as are those with Tipsshow False.
                 ' Under Option Compare Text, every string equality in this method ignores case.
@@ -45,7 +46,11 @@ Partial Public Class Frmmain
                                 ' within the :00 second of its minute. When OperationsTipsEarly is
                                 ' set and tipssort is 3, the current time is shifted forward one
                                 ' minute, so an action due at 08:30 matches on the 08:29:00 tick.
-                                If FrmCalendar.Cdr.CtoGDay2(tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) + ":00" = If(tipsclass(i).OperationsTipsEarly And tipsclass(i).tipssort = 3, UseNow.AddMinutes(1).ToString("yyyy/MM/dd HH:mm:ss"), UseNow.ToString("yyyy/MM/dd HH:mm:ss")) Then
+                                ' A condition that raises would resume inside Then, so the match is
+                                ' worked out first and stays False when the time text cannot be read.
+                                isDue = False
+                                isDue = FrmCalendar.Cdr.CtoGDay2(tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) + ":00" = If(tipsclass(i).OperationsTipsEarly And tipsclass(i).tipssort = 3, UseNow.AddMinutes(1).ToString("yyyy/MM/dd HH:mm:ss"), UseNow.ToString("yyyy/MM/dd HH:mm:ss"))
+                                If isDue Then
                                     ' tipssort 1 collects a popup. Any other sort is an operation:
                                     ' early ones go to Operationsnum for the 60-second warning
                                     ' form, and the rest go to OperationNowsnum and run at once.

@@ -293,7 +293,7 @@ Partial Public Class Frmmain
         If isExitsFile.Exists Then
             WriteINI("Options", "TipStartPosition", Trim(CbTipStartPosition.SelectedIndex + 1), CurPath)
         Else
-            WriteINI("Options", "TipStartPosition", "1", CurPath)
+            WriteINI("Options", "TipStartPosition", Trim(CbTipStartPosition.SelectedIndex + 1), CurPath)
         End If
     End Sub
 
@@ -313,11 +313,13 @@ Partial Public Class Frmmain
             Dim RegLocalMachine As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             On Error Resume Next
             RegLocalMachine.SetValue(Application.ProductName, Application.StartupPath & "\" & System.Windows.Forms.Application.ProductName & ".exe")
+            RegLocalMachine.Close()
             WriteINI("Options", "Autostart", "1", Application.StartupPath & "\setting.ini")
         Else
             Dim RegLocalMachine As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             On Error Resume Next
             RegLocalMachine.DeleteValue(Application.ProductName)
+            RegLocalMachine.Close()
             WriteINI("Options", "Autostart", "0", Application.StartupPath & "\setting.ini")
         End If
         mnuAutoStart.Checked = ChkAutoload.Checked

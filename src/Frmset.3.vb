@@ -66,15 +66,14 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineAdd.Click
-        ' Text compared with a number is converted to a number first. At least one of the three
-        ' parts must be above zero; otherwise the rule is refused and focus goes back to the day
-        ' box.
-        If TxtDefineCircleDay.Text > 0 Or TxtDefineCircleHour.Text > 0 Or TxtDefineCircleMinute.Text > 0 Then
+        ' Val reads an emptied box as 0. At least one of the three parts must be above zero;
+        ' otherwise the rule is refused and focus goes back to the day box.
+        If Val(TxtDefineCircleDay.Text) > 0 Or Val(TxtDefineCircleHour.Text) > 0 Or Val(TxtDefineCircleMinute.Text) > 0 Then
             Dim strCircleshow As String
             ' Units that are zero are left out of the display text, so 2 days, 0 hours and 30
             ' minutes shows as "2天30分". LvwDefine_MouseClick parses this exact format back, so the
             ' unit characters and their order must match in both places.
-            strCircleshow = (If(CInt(TxtDefineCircleDay.Text) > 0, TxtDefineCircleDay.Text & "天", "") & If(CInt(TxtDefineCircleHour.Text) > 0, TxtDefineCircleHour.Text & "时", "") & If(CInt(TxtDefineCircleMinute.Text) > 0, TxtDefineCircleMinute.Text & "分", ""))
+            strCircleshow = (If(Val(TxtDefineCircleDay.Text) > 0, TxtDefineCircleDay.Text & "天", "") & If(Val(TxtDefineCircleHour.Text) > 0, TxtDefineCircleHour.Text & "时", "") & If(Val(TxtDefineCircleMinute.Text) > 0, TxtDefineCircleMinute.Text & "分", ""))
             Dim lvt As ListViewItem
             ' Column 0 holds the row count plus one at the moment of adding, so numbering starts
             ' at 1.
@@ -185,10 +184,16 @@ Partial Public Class Frmset
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineRevise.Click
         If LvwDefine.SelectedItems.Count > 0 Then
+            ' A revised rule needs a length above zero, as at add.
+            If Not (Val(TxtDefineCircleDay.Text) > 0 Or Val(TxtDefineCircleHour.Text) > 0 Or Val(TxtDefineCircleMinute.Text) > 0) Then
+                MsgBox("自定义持续时间中天数、小时数或分钟数为0！")
+                TxtDefineCircleDay.Select()
+                Exit Sub
+            End If
             Dim strCircleshow As String
             ' Uses the same display format as Button2_Click. Only the first selected row is
             ' changed.
-            strCircleshow = (If(CInt(TxtDefineCircleDay.Text) > 0, TxtDefineCircleDay.Text & "天", "") & If(CInt(TxtDefineCircleHour.Text) > 0, TxtDefineCircleHour.Text & "时", "") & If(CInt(TxtDefineCircleMinute.Text) > 0, TxtDefineCircleMinute.Text & "分", ""))
+            strCircleshow = (If(Val(TxtDefineCircleDay.Text) > 0, TxtDefineCircleDay.Text & "天", "") & If(Val(TxtDefineCircleHour.Text) > 0, TxtDefineCircleHour.Text & "时", "") & If(Val(TxtDefineCircleMinute.Text) > 0, TxtDefineCircleMinute.Text & "分", ""))
             LvwDefine.SelectedItems(0).SubItems(1).Text = strCircleshow
             LvwDefine.SelectedItems(0).SubItems(2).Text = DTTime.Value.ToString("HH:mm")
             LvwDefine.SelectedItems(0).SubItems(3).Text = If(ChkDefineremind.Checked, "是", "否")
@@ -204,6 +209,8 @@ Partial Public Class Frmset
 
     Private Sub LvwDefine_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LvwDefine.MouseClick
         Dim str As String
+        ' A Ctrl-click can leave no row selected.
+        If LvwDefine.SelectedItems.Count = 0 Then Exit Sub
         str = LvwDefine.SelectedItems(0).SubItems(1).Text
         ' Parses the repeat text built in Button2_Click back into the three boxes. For "2天30分" the
         ' day is "2" and the rest is "30分". That rest has no "时", so the hour becomes "0". Because
@@ -264,7 +271,7 @@ Partial Public Class Frmset
 
     Private Sub Btnmusic_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnmusic.Click
         Dim chooseold As Boolean = False
-        Frmmain.FD.Filter = "mp3 files|*.mp3"
+        FD.Filter = "mp3 files|*.mp3"
         If FD.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             If FD.FileName <> "" Then
                 For i As Integer = 0 To CBmusic.Items.Count - 1
@@ -571,10 +578,10 @@ Partial Public Class Frmset
                 ' platform's form: "C:\Tools\app.exe" (Windows) or "/opt/tools/app.exe" gives
                 ' "app.exe".
                 str = IO.Path.GetFileName(TxtChooseApp.Text)
-                ' The name is cut at the first dot, so "app.exe" becomes "app" and "my.tool.exe"
-                ' becomes "my".
-                If InStr(str, ".") > 0 Then
-                    str = str.Substring(0, InStr(str, ".") - 1)
+                ' The name is cut at the last dot, so "app.exe" becomes "app" and "my.tool.exe"
+                ' becomes "my.tool".
+                If InStrRev(str, ".") > 0 Then
+                    str = str.Substring(0, InStrRev(str, ".") - 1)
                 End If
                 KillChoosedProcess(str)
         End Select

@@ -2,7 +2,7 @@ Option Compare Text
 Module KillProcess
     Public Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Integer, ByVal bInheritHandle As Integer, ByVal dwProcessId As Integer) As Integer 'Windows API函数声明
     Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Integer) As Integer 'Windows API函数声明
-    Public Declare Function QueryFullProcessImageName Lib "kernel32" Alias "QueryFullProcessImageNameA" (ByVal hProcess As Integer, ByVal dwFlags As Integer, ByVal lpExeName As String, ByVal lpdwSize As Integer) As Boolean 'Windows API函数声明
+    Public Declare Function QueryFullProcessImageName Lib "kernel32" Alias "QueryFullProcessImageNameA" (ByVal hProcess As Integer, ByVal dwFlags As Integer, ByVal lpExeName As String, ByRef lpdwSize As Integer) As Boolean 'Windows API函数声明
     Public Const PROCESS_ALL_ACCESS As Integer = &H1F0FFF
     Public Const PROCESS_NAME_NATIVE = 1
 
@@ -14,7 +14,8 @@ Module KillProcess
         ' Flag 1 asks for the native device path form, not a drive-letter path.
         QueryFullProcessImageName(lHwndProcess, PROCESS_NAME_NATIVE, ExePathName, ExePathNameLen)
         CloseHandle(lHwndProcess)
-        Return ExePathName
+        ' The size comes back as the length of the path written.
+        Return Left(ExePathName, ExePathNameLen)
     End Function
 
     ''' <summary>

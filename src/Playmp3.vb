@@ -32,9 +32,11 @@ Module Playmp3
         Dim F1 As Frmmain = Frmmain
         If filename = "" Then
             If F1.FD.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-                filename = GetShortPath(filename)
+                filename = GetShortPath(F1.FD.FileName)
                 Dim st1 As String = "open " + filename + " alias mp3"
                 Dim st2 As String = Nothing
+                ' As below, the alias is closed before it is opened again.
+                mciSendString("close mp3", st2, 0, 0)
                 mciSendString(st1, st2, 0, 0)
                 st2 = "Play mp3"
                 st1 = Nothing

@@ -8,11 +8,14 @@ Module TempFile
 
     ''' <summary>
     ''' Copies the sound into TempPath under a name of letters and digits, keeping its extension,
-    ''' and returns the copy's path. A name without "\" is taken from the program folder.
+    ''' and returns the copy's path. A name without "\" is taken from the program folder. A sound
+    ''' file that is gone gives "", and Playmusic then asks for one.
     ''' </summary>
     Public Function sFileCopy(ByVal FileName As String) As String
         Dim CopyName As String = TempPath & Guid.NewGuid.ToString("N") & IO.Path.GetExtension(FileName)
-        File.Copy(If(InStr(FileName, "\") > 0, FileName, Application.StartupPath & "\" & FileName), CopyName, True)
+        FileName = If(InStr(FileName, "\") > 0, FileName, Application.StartupPath & "\" & FileName)
+        If Not File.Exists(FileName) Then Return ""
+        File.Copy(FileName, CopyName, True)
         CopiedFiles.Add(CopyName)
         Return CopyName
     End Function

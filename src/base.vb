@@ -98,7 +98,7 @@ Module base
                         sTime = "每年" + .DTDate.Value.ToString("MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
                     End If
                 Case 6
-                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(.TxtCircleDay.Text)) + "/" + Trim(Str(.TxtCircleHour.Text)) + "/" + Trim(Str(.TxtCircleMinute.Text))
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(Val(.TxtCircleDay.Text))) + "/" + Trim(Str(Val(.TxtCircleHour.Text))) + "/" + Trim(Str(Val(.TxtCircleMinute.Text)))
                 Case 7
                     getwon = True
                     sTime = .DTDate.Value.ToString("yyyy/MM/dd") + setfrmset.getDefineSet(getwon)
@@ -181,7 +181,7 @@ Module base
                         sTime = "每年" + .DTDate.Value.ToString("MM/dd") + " " + .DTTime.Value.ToString("HH:mm")
                     End If
                 Case 6
-                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(.TxtCircleDay.Text)) + "/" + Trim(Str(.TxtCircleHour.Text)) + "/" + Trim(Str(.TxtCircleMinute.Text))
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(Val(.TxtCircleDay.Text))) + "/" + Trim(Str(Val(.TxtCircleHour.Text))) + "/" + Trim(Str(Val(.TxtCircleMinute.Text)))
             End Select
 
 
@@ -1098,7 +1098,7 @@ Module base
             GetType7Time = GetType7Time.AddDays(ilastday)
             GetType7Time = GetType7Time.AddHours(ilasthour)
             GetType7Time = GetType7Time.AddMinutes(ilastminute)
-            Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+            Type7tiptext = t6time
             If Date.Compare(GetType7Time, Now) >= 0 Then
                 Exit Do
             End If
@@ -1146,7 +1146,7 @@ Module base
             ttime = ttime.AddDays(ilastday)
             ttime = ttime.AddHours(ilasthour)
             ttime = ttime.AddMinutes(ilastminute)
-            Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+            Type7tiptext = t6time
             If Date.Compare(ttime, Now) >= 0 Then
                 If istip = True Then
                     Return False
@@ -1154,7 +1154,7 @@ Module base
                     ttime = ttime.AddMinutes(0 - ilastminute)
                     ttime = ttime.AddHours(0 - ilasthour)
                     ttime = ttime.AddDays(0 - ilastday)
-                    Type7tiptext = Mid$(t6time, InStrRev(t6time, " ") + 1)
+                    Type7tiptext = t6time
                     Return True
                 End If
             End If

@@ -56,9 +56,9 @@ Module setfrmset
                                                 "每月重复未选择具体几号")
                     End If
                 Case 6
-                    ' Passes if any of day, hour or minute is above 0. All three boxes must hold
-                    ' numeric text, because CDbl raises an error on anything else.
-                    If (CDbl(.TxtCircleDay.Text) > 0) Or (CDbl(.TxtCircleHour.Text) > 0) Or (CDbl(.TxtCircleMinute.Text) > 0) Then
+                    ' Passes if any of day, hour or minute is above 0. Val reads an emptied box as
+                    ' 0.
+                    If (Val(.TxtCircleDay.Text) > 0) Or (Val(.TxtCircleHour.Text) > 0) Or (Val(.TxtCircleMinute.Text) > 0) Then
                         'OK
                     Else
                         errorinfo = If(errorinfo.Length > 0, errorinfo & "、" & "循环重复中天/时/分都为0", _
@@ -147,7 +147,7 @@ Module setfrmset
                         dtTime = "每年" & .DTDate.Value.ToString("MM/dd") & " " & .DTTime.Value.ToString("HH:mm")
                     End If
                 Case 6
-                    If (CDbl(.TxtCircleDay.Text) > 0) Or (CDbl(.TxtCircleHour.Text) > 0) Or (CDbl(.TxtCircleMinute.Text) > 0) Then
+                    If (Val(.TxtCircleDay.Text) > 0) Or (Val(.TxtCircleHour.Text) > 0) Or (Val(.TxtCircleMinute.Text) > 0) Then
                         'ok
                     Else
                         MsgBox("循环周期中天数、小时数或分钟数为0！")
@@ -162,11 +162,11 @@ Module setfrmset
                         .TxtCircleDay.Select()
                         Exit Sub
                     End If
-                    ' Str reads the box text as a number and puts a leading space before
-                    ' non-negative values, which Trim removes. The stored tail is day/hour/minute,
-                    ' e.g. 1 day 2 hours 30 minutes becomes "1/2/30".
-                    dtTime = .DTDate.Value.ToString("yyyy/MM/dd") & " " & .DTTime.Value.ToString("HH:mm") & " " & Trim(Str(.TxtCircleDay.Text)) & "/" & _
-                                                     Trim(Str(.TxtCircleHour.Text)) & "/" & Trim(Str(.TxtCircleMinute.Text))
+                    ' Val reads the box text as a number (an emptied box as 0), and Str puts a
+                    ' leading space before non-negative values, which Trim removes. The stored tail
+                    ' is day/hour/minute, e.g. 1 day 2 hours 30 minutes becomes "1/2/30".
+                    dtTime = .DTDate.Value.ToString("yyyy/MM/dd") & " " & .DTTime.Value.ToString("HH:mm") & " " & Trim(Str(Val(.TxtCircleDay.Text))) & "/" & _
+                                                     Trim(Str(Val(.TxtCircleHour.Text))) & "/" & Trim(Str(Val(.TxtCircleMinute.Text)))
                 Case 7
                     isselected = True
                     ' The custom form is the start date followed directly by the getDefineSet
@@ -297,7 +297,8 @@ Module setfrmset
                 ' A one-time item whose moment is past becomes "过期", even if it was paused. A
                 ' future item stays "暂停" if paused and otherwise becomes "有效".
                 Case 1
-                    If tipsclass(itm).isLunarCalendar Then
+                    ' The flag in tipsclass is still the old one: the box holds the one just saved.
+                    If .ChkChineseDate.Checked Then
                         ' A lunar one-time value is "<lunar date> HH:mm". The part before the
                         ' first space goes through CtoGDay2, and ":00" seconds are appended before
                         ' comparing with Now.
@@ -533,6 +534,12 @@ Module setfrmset
             .DTTime.Left = .DTDate.Left
             .DTTime.Visible = True
             .Pnlmain.Width = 284
+            ' Hidden before setLblOpenCloseApp, which places the operation panel under the
+            ' lowest panel still shown.
+            .Pnlweek.Visible = False
+            .Pnlday.Visible = False
+            .Pnlcircle.Visible = False
+            .Pnldefine.Visible = False
             If Not isop Then
                 .PnlOperation.Visible = False
                 .Pnlmusic.Top = 140
@@ -556,10 +563,6 @@ Module setfrmset
                 .Lbltype7.Enabled = False
             End If
             .ChkChineseDate.Visible = False
-            .Pnlweek.Visible = False
-            .Pnlday.Visible = False
-            .Pnlcircle.Visible = False
-            .Pnldefine.Visible = False
             .pnlset.Width = .Pnlmain.Left + .Pnlmain.Width
             .Width = .pnlset.Left + .pnlset.Width + 5
             .Height = .pnlset.Height
@@ -1187,6 +1190,7 @@ Module setfrmset
                 addtemptext = Mid(addtext, 1, InStr(addtext, "|") - 1)
                 tempdymduration = Mid(addtemptext, InStr(addtemptext, " ") + 1)
                 temptxt = Mid(tempdymduration, InStr(tempdymduration, " ") + 1)
+                ' The text is the rest of the rule, spaces and all.
                 Dim TekOnly As String = Mid(temptxt, InStr(temptxt, " ") + 1)
                 lstitm = .LvwDefine.Items.Add(intCounts)
                 ' The first two fields are cut including their trailing space, and getDefineSet
@@ -1195,7 +1199,7 @@ Module setfrmset
                 lstitm.SubItems.AddRange(New String() {Mid(addtemptext, 1, InStr(addtemptext, " ")), _
                                                        Mid(tempdymduration, 1, InStr(tempdymduration, " ")), _
                                                        If(Trim(Mid(temptxt, 1, InStr(temptxt, " "))) = "1", "是", "否"), _
-                                                       Mid(TekOnly, InStrRev(TekOnly, " ") + 1)})
+                                                       TekOnly})
                 ' After the last rule addtext is empty, so the Do condition ends the loop.
                 If InStr(addtext, "|") > 0 Then
                     addtext = Mid(addtext, InStr(addtext, "|") + 1)
@@ -1330,7 +1334,8 @@ Module setfrmset
                                                                                           "/" & tipsclass(ii).tipstime.Substring(2, 5), 1)
                             .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         End If
-                        .DTTime.Value = Now.ToString("yyyy/") & Mid(tipsclass(ii).tipstime, 3)
+                        ' Only the time is taken: a lunar month and day such as 02/30 is no Gregorian date.
+                        .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, 9)
                     Else
                         .ChkChineseDate.Checked = False
                         ' For Gregorian yearly items, a date already past this year is shown in

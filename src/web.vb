@@ -36,6 +36,8 @@ Module web
                         Dim p As Integer = Convert.ToInt32(kb1 / kb2 * 100.0F)
                     End If
                 End While
+                ' A connection that ends before the whole length has come saves nothing.
+                If LeftSize > 0 Then Throw New WebException("更新文件未下载完整")
                 FileStr = FileStr.Replace("/", "\")
                 CreateDirtory(TempPath & FileStr)
                 Dim MyFileStream As New FileStream(TempPath & FileStr, FileMode.Create, FileAccess.Write)
@@ -62,10 +64,10 @@ Module web
         Next
     End Sub
     ''' <summary>
-    ''' 获取整型版本号
+    ''' 获取版本号，逐段比较（1.2.10 新于 1.2.9）
     ''' </summary>
-    Public Function GetVersion(ByVal Version As String) As Integer
-        Return Version.Replace(".", "")
+    Public Function GetVersion(ByVal Version As String) As System.Version
+        Return New System.Version(Version)
     End Function
 
     Public Function FileTrue(ByVal str As String) As Boolean

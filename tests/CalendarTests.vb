@@ -37,6 +37,24 @@ Public Class CalendarTests
         Assert.Equal("有效", Main.Lvw.Items(0).SubItems(3).Text)
     End Sub
 
+    <Fact>
+    Public Sub EditsOfLunarItemsReadTheirDatesAsLunar()
+        Dim soon As Date = Today.AddDays(2)
+        WriteRemind("tipssort=1|name=改农历|tipstext=|tipstime=" & soon.ToString("yyyy/MM/dd") & " 08:00|isvalid=有效|tipstype=1|tipsmusic=一生所爱.mp3|tipsmusictype=2",
+                    "tipssort=1|name=二月三十|tipstext=|tipstime=每年02/30 08:00|isvalid=有效|tipstype=5|isLunarCalendar=1|tipsmusic=一生所爱.mp3|tipsmusictype=2")
+        StartProgram()
+        ' 农历 ticked on a dated reminder: the date saved is read as lunar (二月三十 is no Gregorian day).
+        Main.Lvw.Items(0).Selected = True
+        Main.BtnChange.PerformClick()
+        Setform.ChkChineseDate.Checked = True
+        Setform.CBChineseDay.Text = CInt(Easyintimer.My.MyProject.Forms.FrmCalendar.Cdr.GetChineseDateTime(Today, 1)) + 1 & "年二月三十"
+        Setform.Btnok.PerformClick()
+        Assert.Equal({"有效", "1"}, {Ini("tips1", "isvalid"), Ini("tips1", "isLunarCalendar")})
+        ' A yearly lunar day with no Gregorian twin (二月三十) opens with its time.
+        setfrmset.SetFrmsetSetting(1)
+        Assert.Equal("08:00", Setform.DTTime.Value.ToString("HH:mm"))
+    End Sub
+
     <Theory>
     <InlineData("2026-12-16", "2026年冬月初八", "2026/11/08")>
     <InlineData("2026-12-18", "2026年冬月初十", "2026/11/10")>

@@ -60,7 +60,8 @@ Public Class OperationTests
 
     <Fact>
     Public Sub OperationStartEndsTheProcessesOfTheNamedProgram()
-        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath, "eitsleeper")
+        ' A name with more than one dot loses only its extension: the process is "eit.sleeper".
+        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath, "eit.sleeper.exe")
         File.Copy("/bin/sleep", copy, True)
         Dim sleeper As Process = Process.Start(copy, "30")
         Threading.Thread.Sleep(200)

@@ -39,6 +39,13 @@ Public Class ReminderTests
         Setform.Btnok.PerformClick()
         Assert.Equal({"任务名称为空、每周重复未选择具体周几,还请检查！"}, Messages)
         Assert.Equal("1", Ini("tipstotal", "total"))
+
+        ' An emptied cycle box counts as 0.
+        Click(Setform.Lbltype6)
+        Setform.Txtname.Text = "循环"
+        Setform.TxtCircleDay.Text = "" : Setform.TxtCircleHour.Text = "2"
+        Setform.Btnok.PerformClick()
+        Assert.EndsWith(" 0/2/0", Ini("tips2", "tipstime"))
     End Sub
 
     <Fact>
@@ -49,23 +56,34 @@ Public Class ReminderTests
         Dim start As Date = CDate(Now.AddMinutes(-100).ToString("yyyy/MM/dd HH:mm"))
         Setform.DTDate.Value = start
         Setform.DTTime.Value = start
-        Setform.TxtDefineCircleDay.Text = "0" : Setform.TxtDefineCircleHour.Text = "1" : Setform.TxtDefineCircleMinute.Text = "30"
-        Setform.TxtDefinetext.Text = "吃药"
+        ' An emptied box counts as 0.
+        Setform.TxtDefineCircleDay.Text = "" : Setform.TxtDefineCircleHour.Text = "1" : Setform.TxtDefineCircleMinute.Text = "30"
+        Setform.TxtDefinetext.Text = "吃药 两粒"
         Setform.BtndefineAdd.PerformClick()
         Setform.TxtDefineCircleHour.Text = "0" : Setform.TxtDefineCircleMinute.Text = "45"
-        Setform.TxtDefinetext.Text = "复查"
+        Setform.TxtDefinetext.Text = "复查 空腹"
         Setform.BtndefineAdd.PerformClick()
         Assert.Equal(start.AddMinutes(90).ToString("HH:mm"), Setform.LvwDefine.Items(1).SubItems(2).Text)
+        ' A rule revised to no length is refused, as at add; a click that leaves no row selected changes nothing.
+        Setform.LvwDefine.Items(0).Selected = True
+        Setform.TxtDefineCircleHour.Text = "" : Setform.TxtDefineCircleMinute.Text = "0"
+        Setform.BtndefineRevise.PerformClick()
+        Assert.Equal({"自定义持续时间中天数、小时数或分钟数为0！"}, Messages)
+        Assert.Equal("1时30分", Setform.LvwDefine.Items(0).SubItems(1).Text)
+        Setform.LvwDefine.Items(0).Selected = False
+        GetType(Windows.Forms.Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Setform.LvwDefine, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
 
         Setform.Txtname.Text = "疗程"
         Setform.CBmusic.SelectedIndex = 0
         Setform.Btnok.PerformClick()
-        Dim stored As String = start.ToString("yyyy/MM/dd") & "|1时30分 " & start.ToString("HH:mm") & " 1 吃药|45分 " & start.AddMinutes(90).ToString("HH:mm") & " 1 复查|"
+        Dim stored As String = start.ToString("yyyy/MM/dd") & "|1时30分 " & start.ToString("HH:mm") & " 1 吃药 两粒|45分 " & start.AddMinutes(90).ToString("HH:mm") & " 1 复查 空腹|"
         Assert.Equal(stored, Ini("tips1", "tipstime"))
         Assert.Equal("有效", Main.Lvw.Items(0).SubItems(3).Text)
         ' The first rule ended ten minutes ago, so the next time is the second rule's, with its text.
         Assert.Equal(start.AddMinutes(135), GetType7Time(stored, 0))
-        Assert.Equal("复查", Type7tiptext)
+        Assert.Equal("复查 空腹", Type7tiptext)
+        setfrmset.SetFrmsetSetting(0)
+        Assert.Equal({"吃药 两粒", "复查 空腹"}, Setform.LvwDefine.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(4).Text))
     End Sub
 
     <Fact>

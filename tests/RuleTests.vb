@@ -14,7 +14,7 @@ Public Class RuleTests
         StartProgram()
         Main.Lvw.Items(0).Selected = True
         setfrmset.SetFrmsetSetting(0)
-        Setform.TxtCircleDay.Text = "0" : Setform.TxtCircleHour.Text = "0" : Setform.TxtCircleMinute.Text = "0"
+        Setform.TxtCircleDay.Text = "" : Setform.TxtCircleHour.Text = "0" : Setform.TxtCircleMinute.Text = "0"
         setfrmset.ChangeSet(Main.Lvw, 0)
         Assert.Equal({"1", "2", "30"}, {Setform.TxtCircleDay.Text, Setform.TxtCircleHour.Text, Setform.TxtCircleMinute.Text})
 
@@ -31,6 +31,14 @@ Public Class RuleTests
 
         Assert.Equal({"循环周期中天数、小时数或分钟数为0！", "未选择要每月几号要提醒,程序将恢复为原设置"}, Messages)
         Assert.Equal({"2026/12/01 08:00 1/2/30", "每月/3/9/ 08:00"}, {Ini("tips1", "tipstime"), Ini("tips2", "tipstime")})
+
+        ' An emptied box counts as 0 when the rest make a cycle.
+        Main.Lvw.Items(1).Selected = False
+        Main.Lvw.Items(0).Selected = True
+        setfrmset.SetFrmsetSetting(0)
+        Setform.TxtCircleDay.Text = "" : Setform.TxtCircleHour.Text = "3" : Setform.TxtCircleMinute.Text = "0"
+        setfrmset.ChangeSet(Main.Lvw, 0)
+        Assert.Equal("2026/12/01 08:00 0/3/0", Ini("tips1", "tipstime"))
     End Sub
 
     <Fact>
