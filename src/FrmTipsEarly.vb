@@ -126,7 +126,7 @@ Public Class FrmTipsEarly
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
+    Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         '停止音乐播放 图标恢复
         playstop()
         Frmmain.TimerMusic.Enabled = False

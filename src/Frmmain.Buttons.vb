@@ -143,7 +143,7 @@ Partial Public Class Frmmain
         ' The caption decides whether the reminder handler or the task handler runs, so renaming a
         ' caption changes the routing.
         If BtnNew.Text = "新建提醒" Then
-            删除ToolStripMenuItem_Click(Me, New System.EventArgs)
+            TSMnew_Click(Me, New System.EventArgs)
         Else
             TSMNewOperation_Click(Me, New System.EventArgs)
         End If
@@ -161,7 +161,7 @@ Partial Public Class Frmmain
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         If BtnDel.Text = "删除提醒" Then
-            修改ToolStripMenuItem_Click(Me, New System.EventArgs)
+            TSMdel_Click(Me, New System.EventArgs)
         Else
             TSMDelOperation_Click(Me, New System.EventArgs)
         End If
@@ -177,7 +177,7 @@ Partial Public Class Frmmain
 
     Private Sub BtnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnChange.Click
         If BtnChange.Text = "修改提醒" Then
-            暂停ToolStripMenuItem_Click(Me, New System.EventArgs)
+            TSMchange_Click(Me, New System.EventArgs)
         Else
             TSMChangeOperation_Click(Me, New System.EventArgs)
         End If
@@ -195,7 +195,7 @@ Partial Public Class Frmmain
         ' A Contains test rather than an exact match, because this caption also takes the
         ' 暂停操作/开启操作 values; any caption containing 提醒 goes to the reminder handler.
         If InStr(BtnPause.Text, "提醒") Then
-            新建提醒ToolStripMenuItem_Click(Me, New System.EventArgs)
+            TSMpause_Click(Me, New System.EventArgs)
         Else
             TSMPauseOperation_Click(Me, New System.EventArgs)
         End If
@@ -211,7 +211,7 @@ Partial Public Class Frmmain
 
     Private Sub BtnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBackup.Click
         If BtnBackup.Text = "备份提醒" Then
-            导入提醒ToolStripMenuItem_Click(Me, New System.EventArgs)
+            TSMBackup_Click(Me, New System.EventArgs)
         Else
             TSMBcakupOperation_Click(Me, New System.EventArgs)
         End If
@@ -227,7 +227,7 @@ Partial Public Class Frmmain
 
     Private Sub BtnLead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLead.Click
         If BtnLead.Text = "导入提醒" Then
-            导入提醒ToolStripMenuItem1_Click(Me, New System.EventArgs)
+            TSMLoad_Click(Me, New System.EventArgs)
         Else
             TSMLoadOperation_Click(Me, New System.EventArgs)
         End If

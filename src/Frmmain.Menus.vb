@@ -38,7 +38,7 @@ Partial Public Class Frmmain
             UpDateXml.Load(TempPath & "Update/UpdateVer.xml")
             Dim strNewVer As String = UpDateXml.SelectNodes("/Xml/Ver").Item(0).InnerText
             ' 删除下载的xml文件
-            delFlie(TempPath & "Update/UpdateVer.xml")
+            delFile(TempPath & "Update/UpdateVer.xml")
             If strNewVer <> "" Then
                 If GetVersion(Application.ProductVersion) < GetVersion(strNewVer) Then
 
@@ -94,7 +94,7 @@ Partial Public Class Frmmain
         End If
     End Sub
 
-    Private Sub 修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMdel.Click
+    Private Sub TSMdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMdel.Click
         If Lvw.SelectedItems.Count > 0 Then
 
 
@@ -112,7 +112,7 @@ Partial Public Class Frmmain
         End If
     End Sub
 
-    Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMnew.Click
+    Private Sub TSMnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMnew.Click
         Frmset.Close()
         setfrmset.setLbltype1(False, "定时打开")
         isnew = True
@@ -120,7 +120,7 @@ Partial Public Class Frmmain
 
     End Sub
 
-    Private Sub 暂停ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMchange.Click
+    Private Sub TSMchange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMchange.Click
         If Lvw.SelectedItems.Count > 0 Then
             Lvwnum = Lvw.SelectedItems(0).Index
             SetFrmsetSetting(CInt(Lvw.Items(Lvwnum).SubItems(0).Text) - 1)
@@ -130,7 +130,7 @@ Partial Public Class Frmmain
         End If
 
     End Sub
-    Private Sub 新建提醒ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMpause.Click
+    Private Sub TSMpause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMpause.Click
         Dim i As Integer
         If Lvw.SelectedItems.Count > 0 Then
 
@@ -188,7 +188,7 @@ Partial Public Class Frmmain
             MsgBox("未选择需要暂停的提醒！")
         End If
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnabout.Click
+    Private Sub Btnabout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnabout.Click
         BtnNew.Visible = False
         BtnDel.Visible = BtnNew.Visible
         BtnChange.Visible = BtnNew.Visible
@@ -201,7 +201,7 @@ Partial Public Class Frmmain
         Frmabout.Show()
 
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btntips.Click
+    Private Sub Btntips_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btntips.Click
         Lvw.Visible = True
         LvwOperation.Visible = False
         PnlSetting.Visible = False
@@ -347,7 +347,7 @@ Partial Public Class Frmmain
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
     End Sub
 
-    Private Sub 导入提醒ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMBackup.Click
+    Private Sub TSMBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMBackup.Click
         Dim FileName As String
 
         If tipsclass(0).name <> "$&NoOneTipsNow&$" Then
@@ -365,7 +365,7 @@ Partial Public Class Frmmain
         End If
     End Sub
 
-    Private Sub 导入提醒ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMLoad.Click
+    Private Sub TSMLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMLoad.Click
         FD.Filter = "eit|*.eit"
         If FD.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             If FD.FileName <> "" Then
@@ -437,7 +437,7 @@ Partial Public Class Frmmain
         Control.ExitWindows(SystemManager.RestartOptions.Reboot, True)
     End Sub
 
-    Private Sub BtnControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOperation.Click
+    Private Sub BtnOperation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOperation.Click
         Lvw.Visible = False
         PnlSetting.Visible = False
         LvwOperation.Visible = True

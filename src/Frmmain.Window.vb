@@ -216,7 +216,7 @@ Partial Public Class Frmmain
     End Sub
 
     ''最小化
-    Private Sub Frmain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Frmmain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Minimising hides the form. It comes back only through the tray icon or the show-menu
         ' item.
         If Me.WindowState = FormWindowState.Minimized Then
@@ -304,7 +304,7 @@ Partial Public Class Frmmain
         ' Both exit paths run delall, remove tmpfile and dispose the tray icon before ending the
         ' application.
         delall()
-        delFlie(tmpfile)
+        delFile(tmpfile)
         NotifyIcon1.Dispose()
         Application.Exit()
     End Sub
@@ -328,7 +328,7 @@ Partial Public Class Frmmain
 
     End Sub
 
-    Private Sub 显示界面ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuShowMain.Click
+    Private Sub TSMenuShowMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuShowMain.Click
         Me.Show() '避免不显示界面
         Me.Focus()
 
@@ -336,13 +336,13 @@ Partial Public Class Frmmain
 
     Private Sub 退出ToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click
         delall()
-        delFlie(tmpfile)
+        delFile(tmpfile)
         NotifyIcon1.Dispose()
         Application.Exit()
     End Sub
 
     '开机启动
-    Private Sub 开机启动ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAutoStart.Click
+    Private Sub mnuAutoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAutoStart.Click
         ' The check state is flipped first, so the branch below acts on the new state.
         mnuAutoStart.Checked = Not mnuAutoStart.Checked
         If mnuAutoStart.Checked = True Then

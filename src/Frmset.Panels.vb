@@ -65,7 +65,7 @@ Partial Public Class Frmset
         Pnlmusictype.Visible = True
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineAdd.Click
+    Private Sub BtndefineAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineAdd.Click
         ' Val reads an emptied box as 0. At least one of the three parts must be above zero;
         ' otherwise the rule is refused and focus goes back to the day box.
         If Val(TxtDefineCircleDay.Text) > 0 Or Val(TxtDefineCircleHour.Text) > 0 Or Val(TxtDefineCircleMinute.Text) > 0 Then
@@ -124,7 +124,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineDel.Click
+    Private Sub BtndefineDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineDel.Click
         ' With nothing selected, delete does nothing.
         If LvwDefine.SelectedItems Is Nothing OrElse LvwDefine.SelectedItems.Count <= 0 Then
         Else
@@ -157,12 +157,12 @@ Partial Public Class Frmset
         If Btnplay.Text = "试听" Then
             Btnplay.Text = "停止"
             ' The result of sFileCopy is compared with the path in tmpfile. The old tmpfile goes
-            ' to delFlie only when the paths differ, so the file about to be played is never the
+            ' to delFile only when the paths differ, so the file about to be played is never the
             ' one deleted. On first use tmpfile simply takes the new path.
             stmpfile = sFileCopy(CBmusic.Text)
             If tmpfile <> "" Then
                 If tmpfile <> stmpfile Then
-                    delFlie(tmpfile)
+                    delFile(tmpfile)
                     tmpfile = stmpfile
 
                 End If
@@ -182,7 +182,7 @@ Partial Public Class Frmset
         Hide()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineRevise.Click
+    Private Sub BtndefineRevise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtndefineRevise.Click
         If LvwDefine.SelectedItems.Count > 0 Then
             ' A revised rule needs a length above zero, as at add.
             If Not (Val(TxtDefineCircleDay.Text) > 0 Or Val(TxtDefineCircleHour.Text) > 0 Or Val(TxtDefineCircleMinute.Text) > 0) Then
@@ -191,7 +191,7 @@ Partial Public Class Frmset
                 Exit Sub
             End If
             Dim strCircleshow As String
-            ' Uses the same display format as Button2_Click. Only the first selected row is
+            ' Uses the same display format as BtndefineAdd_Click. Only the first selected row is
             ' changed.
             strCircleshow = (If(Val(TxtDefineCircleDay.Text) > 0, TxtDefineCircleDay.Text & "天", "") & If(Val(TxtDefineCircleHour.Text) > 0, TxtDefineCircleHour.Text & "时", "") & If(Val(TxtDefineCircleMinute.Text) > 0, TxtDefineCircleMinute.Text & "分", ""))
             LvwDefine.SelectedItems(0).SubItems(1).Text = strCircleshow
@@ -212,7 +212,7 @@ Partial Public Class Frmset
         ' A Ctrl-click can leave no row selected.
         If LvwDefine.SelectedItems.Count = 0 Then Exit Sub
         str = LvwDefine.SelectedItems(0).SubItems(1).Text
-        ' Parses the repeat text built in Button2_Click back into the three boxes. For "2天30分" the
+        ' Parses the repeat text built in BtndefineAdd_Click back into the three boxes. For "2天30分" the
         ' day is "2" and the rest is "30分". That rest has no "时", so the hour becomes "0". Because
         ' InStr returned 0, Mid keeps the whole "30分", and the minute becomes "30". A missing unit
         ' always reads as "0".
@@ -293,7 +293,7 @@ Partial Public Class Frmset
 
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CBChineseDay.KeyPress
+    Private Sub CBChineseDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CBChineseDay.KeyPress
         ' Every key is swallowed, so the lunar date can only be set through the calendar popup.
         e.Handled = True
     End Sub
@@ -332,7 +332,7 @@ Partial Public Class Frmset
         End If
     End Sub
 
-    Private Sub CBChineseDay_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CBChineseDay.MouseDown
+    Private Sub CBChineseDay_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CBChineseDay.MouseDown
         If Not FrmCalendar.Visible Then
             ' FrmCalendar is a separate form, so its screen position is the sum of this form's
             ' position, the panel offset and the combo box position. This places it just under the
@@ -374,11 +374,11 @@ Partial Public Class Frmset
 
     End Sub
 
-    Private Sub Button1_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTipsType.Click
+    Private Sub BtnTipsType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTipsType.Click
         CMSHoliday.Show(Cursor.Position)
     End Sub
 
-    Private Sub ButaogiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtmWorkDay.Click
+    Private Sub BtmWorkDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtmWorkDay.Click
         ' The three day filters are toggled by hand here. Clicking the only checked item shows the
         ' message and leaves it checked, so at least one of workday, weekend and holiday always
         ' stays selected. BtmWeekEnd_Click and BtmHoliday_Click keep the same rule.
@@ -603,11 +603,11 @@ Partial Public Class Frmset
 
     End Sub
 
-    Private Sub Label2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblChooseAppArg.Click
+    Private Sub LblChooseAppArg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblChooseAppArg.Click
 
     End Sub
 
-    Private Sub Label4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblWarning.Click
+    Private Sub LblWarning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblWarning.Click
 
     End Sub
 

@@ -5,7 +5,7 @@ Partial Public Class Frmset
     Inherits System.Windows.Forms.Form
 
 #Region "类型设置控件事件代码"
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbltype1.Click
+    Private Sub Lbltype1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbltype1.Click
         ' Types 1 to 6 share one rule. When istipsLvwChoose is set, the setter gets False and an
         ' empty text. Otherwise it gets True and the default text 定时打开. Keep all six branches in
         ' step when changing this.
@@ -19,7 +19,7 @@ Partial Public Class Frmset
     ''' Each picker label is highlighted on every MouseMove and restored on MouseLeave. A new option
     ''' label needs both handlers, or it keeps the ActiveCaption colour after the pointer leaves.
     ''' </summary>
-    Private Sub Label2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Lbltype1.MouseMove
+    Private Sub Lbltype1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Lbltype1.MouseMove
         Lbltype1.BackColor = SystemColors.ActiveCaption
     End Sub
     Private Sub Lblhide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lblhide.Click
@@ -170,7 +170,7 @@ Partial Public Class Frmset
 
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lblmusichide.Click
+    Private Sub Lblmusichide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lblmusichide.Click
         ' Closes the music picker and leaves Lblmusictype unchanged.
         Pnlmusictype.Visible = False
     End Sub
@@ -244,19 +244,19 @@ Partial Public Class Frmset
     End Sub
 #End Region
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday4.CheckedChanged
+    Private Sub chkday4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday4.CheckedChanged
 
     End Sub
 
-    Private Sub CheckBox16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday13.CheckedChanged
+    Private Sub chkday13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday13.CheckedChanged
 
     End Sub
 
-    Private Sub CheckBox22_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday27.CheckedChanged
+    Private Sub chkday27_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday27.CheckedChanged
 
     End Sub
 
-    Private Sub CheckBox27_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday22.CheckedChanged
+    Private Sub chkday22_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkday22.CheckedChanged
 
     End Sub
 

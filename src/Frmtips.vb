@@ -45,7 +45,7 @@ Public Class Frmtips
             End Select
         End With
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
+    Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         playstop()
         Frmmain.TimerMusic.Enabled = False
         Me.Dispose()

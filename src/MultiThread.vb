@@ -9,7 +9,7 @@ Public Class MultiThread
     ''' Set num before starting a thread on this method, because it is read only when the thread
     ''' runs.
     ''' </summary>
-    Public Sub TheadStart()
+    Public Sub ThreadStart()
         Control.OperationStart(num)
     End Sub
 End Class

@@ -20,7 +20,7 @@ Module TempFile
         Return CopyName
     End Function
 
-    Public Sub delFlie(ByVal FileName As String)
+    Public Sub delFile(ByVal FileName As String)
         If File.Exists(FileName) Then File.Delete(FileName)
     End Sub
 
@@ -29,7 +29,7 @@ Module TempFile
     ''' </summary>
     Public Sub delall()
         For Each CopyName As String In CopiedFiles
-            delFlie(CopyName)
+            delFile(CopyName)
         Next
     End Sub
 End Module

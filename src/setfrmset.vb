@@ -1191,7 +1191,7 @@ Module setfrmset
                 tempdymduration = Mid(addtemptext, InStr(addtemptext, " ") + 1)
                 temptxt = Mid(tempdymduration, InStr(tempdymduration, " ") + 1)
                 ' The text is the rest of the rule, spaces and all.
-                Dim TekOnly As String = Mid(temptxt, InStr(temptxt, " ") + 1)
+                Dim TextOnly As String = Mid(temptxt, InStr(temptxt, " ") + 1)
                 lstitm = .LvwDefine.Items.Add(intCounts)
                 ' The first two fields are cut including their trailing space, and getDefineSet
                 ' trims them when saving again. A flag of "1" shows as "是"; anything else shows as
@@ -1199,7 +1199,7 @@ Module setfrmset
                 lstitm.SubItems.AddRange(New String() {Mid(addtemptext, 1, InStr(addtemptext, " ")), _
                                                        Mid(tempdymduration, 1, InStr(tempdymduration, " ")), _
                                                        If(Trim(Mid(temptxt, 1, InStr(temptxt, " "))) = "1", "是", "否"), _
-                                                       TekOnly})
+                                                       TextOnly})
                 ' After the last rule addtext is empty, so the Do condition ends the loop.
                 If InStr(addtext, "|") > 0 Then
                     addtext = Mid(addtext, InStr(addtext, "|") + 1)

@@ -39,7 +39,7 @@ Module web
                 ' A connection that ends before the whole length has come saves nothing.
                 If LeftSize > 0 Then Throw New WebException("更新文件未下载完整")
                 FileStr = FileStr.Replace("/", "\")
-                CreateDirtory(TempPath & FileStr)
+                CreateDirectory(TempPath & FileStr)
                 Dim MyFileStream As New FileStream(TempPath & FileStr, FileMode.Create, FileAccess.Write)
                 MyFileStream.Write(mByte, 0, mByte.Length)
                 MyStream.Close()
@@ -52,7 +52,7 @@ Module web
     ''' <summary>
     ''' 创建文件夹
     ''' </summary>
-    Private Sub CreateDirtory(ByVal path As String)
+    Private Sub CreateDirectory(ByVal path As String)
         If File.Exists(path) = True Then Exit Sub
         Dim temp As String = String.Empty
         Dim outru() As String = path.Split("\")

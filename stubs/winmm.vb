@@ -4,7 +4,7 @@
 Module winmm
     Private Mode As String = ""
 
-    Public Function mciSendString(ByVal lpstrCommand As String, ByRef lpstrRetumString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
+    Public Function mciSendString(ByVal lpstrCommand As String, ByRef lpstrReturnString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
         Console.WriteLine("mciSendString: " & lpstrCommand)
         Dim verb As String = Split(Trim(lpstrCommand), " ")(0).ToLower
         Select Case verb
@@ -19,7 +19,7 @@ Module winmm
             Case "close"
                 Mode = ""
             Case "status"
-                lpstrRetumString = Mode & Chr(0)
+                lpstrReturnString = Mode & Chr(0)
         End Select
         Return 0
     End Function
