@@ -30,8 +30,7 @@ Public Class FrmTipsEarly
     Private Sub FrmTipsEarly_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Lbltip.BackColor = Color.Transparent
         Me.LblTiptime.BackColor = Color.Transparent
-        Dim FormvarWindow As Integer = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10)
-        SetWindowRgn(Me.Handle, FormvarWindow, True)
+        SetWindowRgn(Me.Handle, CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10), True)
 
 
         Select Case Frmmain.CbTipStartPosition.SelectedIndex
@@ -151,9 +150,8 @@ Public Class FrmTipsEarly
     Private Sub FrmTipsEarly_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The region is fixed to the size it was made with, so it must be rebuilt on every resize
         ' or the widened part would be clipped.
-        Dim FormvarWindow As Integer = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10)
-        SetWindowRgn(Me.Handle, FormvarWindow, True)
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(187, Byte), Integer), CType(CType(188, Byte), Integer))
+        SetWindowRgn(Me.Handle, CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10), True)
+        Me.BackColor = Color.FromArgb(221, 187, 188)
     End Sub
 
 End Class

@@ -3,8 +3,7 @@ Public Class Frmabout
 
     Private Sub Frmabout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The region uses the size at load, so a later resize keeps the old corners.
-        Dim Rgn As Integer = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10)
-        SetWindowRgn(Me.Handle, Rgn, True)
+        SetWindowRgn(Me.Handle, CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 10, 10), True)
         Picname.Image = Frmmain.Icon.ToBitmap()
         Me.Top = Frmmain.Top + 16
         Me.Left = Frmmain.Left + (Frmmain.Width - Me.Width) / 2

@@ -10,11 +10,9 @@ Public Class Frmtips
     Private Sub Frmtips_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Lbltip.BackColor = Color.Transparent
         LblTiptime.BackColor = Color.Transparent
-        Dim ret As Integer
         ' The region is built from the form's current Width and Height, so it must be set after
         ' the size is final. Its corner ellipse is 10 by 10 px.
-        ret = CreateRoundRectRgn(0, 0, Width, Height, 10, 10)
-        SetWindowRgn(Me.Handle, ret, True)
+        SetWindowRgn(Me.Handle, CreateRoundRectRgn(0, 0, Width, Height, 10, 10), True)
         With Frmmain
             ' Index 1 places the pop-up top-left, 2 bottom-left, 3 top-right and 4 bottom-right,
             ' each 3 px from the edge. Index 0 and any other value centre it on the primary

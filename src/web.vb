@@ -16,9 +16,7 @@ Module web
             Dim WebResp As WebResponse = WebReq.GetResponse()
             FileLength = WebResp.ContentLength()
             If FileLength > 0 Then
-                Dim ISize As Double = 0
                 Dim MyStream As Stream = WebResp.GetResponseStream()
-                Dim MyStreamReader As New StreamReader(MyStream)
                 Dim mByte(FileLength - 1) As Byte
                 Dim LeftSize As Integer = mByte.Length
                 Dim MyOffset As Integer = 0
@@ -30,10 +28,6 @@ Module web
                     Else
                         MyOffset += ReadSize
                         LeftSize -= ReadSize
-                        ISize = ISize + ReadSize
-                        Dim kb1 As Single = MyOffset / 1024.0F
-                        Dim kb2 As Single = mByte.Length / 1024.0F
-                        Dim p As Integer = Convert.ToInt32(kb1 / kb2 * 100.0F)
                     End If
                 End While
                 ' A connection that ends before the whole length has come saves nothing.
@@ -43,7 +37,6 @@ Module web
                 Dim MyFileStream As New FileStream(TempPath & FileStr, FileMode.Create, FileAccess.Write)
                 MyFileStream.Write(mByte, 0, mByte.Length)
                 MyStream.Close()
-                MyStreamReader.Close()
                 MyFileStream.Close()
             End If
         Catch Exp As WebException
@@ -93,10 +86,9 @@ Module web
         Dim httpRequest As HttpWebRequest = WebRequest.Create("http://www.update-server.example/" & filename)
         Try
             Dim sr As StreamReader = New StreamReader(httpRequest.GetResponse.GetResponseStream)
-            Dim resu As String = sr.ReadToEnd
-            Dim aa As String = resu
+            Dim NewVer As String = sr.ReadToEnd
             sr.Close()
-            If aa > 1001 Then
+            If NewVer > SoftwareVer Then
                 MsgBox("有新版本")
             Else
                 MsgBox("已是最新！")
