@@ -83,16 +83,16 @@ Partial Public Class Frmmain
     Private Sub LvwOperation_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LvwOperation.MouseClick
         If LvwOperation.SelectedItems.Count >= 1 Then
             Dim i As Integer
-            Dim j As Boolean = False
+            Dim ispaused As Boolean = False
             For i = 0 To LvwOperation.SelectedItems.Count - 1
                 ' One paused item in the selection is enough to offer resume, and resume then
                 ' applies to every selected item, including ones that were not paused.
                 If LvwOperation.SelectedItems(i).SubItems(3).Text = "暂停" Then
-                    j = True
+                    ispaused = True
                     Exit For
                 End If
             Next
-            If j = True Then
+            If ispaused = True Then
                 TSMPauseOperation.Text = "开启操作"
             Else
                 TSMPauseOperation.Text = "暂停操作"

@@ -26,9 +26,8 @@ Partial Public Class Frmmain
     End Sub
 
     Private Sub 检查更新ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 检查更新ToolStripMenuItem.Click
-        Dim ss
-        ss = "http://software.example/"
-        If ss <> "" Then
+        Dim SiteUrl As String = "http://software.example/"
+        If SiteUrl <> "" Then
             DownUpdateFile("Update/UpdateVer.xml", -1) '下载更新文件
         End If
         If FileTrue(TempPath & "Update/UpdateVer.xml") = False Then
@@ -43,7 +42,7 @@ Partial Public Class Frmmain
                 If GetVersion(Application.ProductVersion) < GetVersion(strNewVer) Then
 
                     If MessageBox.Show("发现新的版本，还请点击下载！", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                        Control.OpenExeOrFile(ss & "Easyintimer" & strNewVer.Substring(0, 3) & strNewVer.Substring(4, 1) & ".exe", "")
+                        Control.OpenExeOrFile(SiteUrl & "Easyintimer" & strNewVer.Substring(0, 3) & strNewVer.Substring(4, 1) & ".exe", "")
                     End If
                 Else
                     MsgBox("已是最新版本")
@@ -70,17 +69,17 @@ Partial Public Class Frmmain
 
     Private Sub Lvw_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Lvw.MouseClick
         Dim i As Integer
-        Dim btmp As Boolean = False
+        Dim ispaused As Boolean = False
         If Lvw.SelectedItems.Count >= 1 Then
             For i = 0 To Lvw.SelectedItems.Count - 1
 
                 If Lvw.SelectedItems(i).SubItems(3).Text = "暂停" Then
-                    btmp = True
+                    ispaused = True
                     Exit For
                 End If
 
             Next
-            If btmp = True Then
+            If ispaused = True Then
                 TSMpause.Text = "开启提醒"
                 BtnPause.Text = "开启提醒"
             Else

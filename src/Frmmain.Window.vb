@@ -268,8 +268,8 @@ Partial Public Class Frmmain
         Try
             ' The list includes this process, so more than one entry means another copy is already
             ' running.
-            Dim instance2 As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
-            If instance2.Length > 1 Then
+            Dim instances As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            If instances.Length > 1 Then
                 MessageBox.Show("程序已经打开，请勿重复运行！")
                 NotifyIcon1.Dispose()
                 Application.Exit()

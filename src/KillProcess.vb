@@ -23,15 +23,15 @@ Module KillProcess
     ''' case. ProcessName has no ".exe", so ExeName must omit it too.
     ''' </summary>
     Public Sub KillChoosedProcess(ByVal ExeName As String)
-        Dim Thrdslist As Process() = Process.GetProcesses
-        Dim thrds As Process
-        For Each thrds In Thrdslist
+        Dim ProcessList As Process() = Process.GetProcesses
+        Dim proc As Process
+        For Each proc In ProcessList
             ' A process that cannot be read or killed is skipped, and the loop goes on to the
             ' rest.
             Try
-                Debug.Print("进程名：" & thrds.ProcessName)
-                If thrds.ProcessName = ExeName Then
-                    thrds.Kill()
+                Debug.Print("进程名：" & proc.ProcessName)
+                If proc.ProcessName = ExeName Then
+                    proc.Kill()
                 End If
             Catch ex As Exception
             End Try

@@ -25,9 +25,7 @@ Module base
         DeletePrivateProfileSection(Section, 0, 0, INIFile)
     End Sub
     Public Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As String
-        Dim strTemp As String
-        strTemp = ""
-        strTemp = LSet(strTemp, 256)
+        Dim strTemp As String = Space(256)
         GetPrivateProfileString(Section, AppName, lpDefault, strTemp, Len(strTemp), FileName)
         GetINI = Left(strTemp, InStr(strTemp, Chr(0)) - 1)
     End Function
@@ -38,8 +36,7 @@ Module base
 
     Public Function Getcurversion(ByVal filepath As String) As String
         Try
-            Dim cversion As String = Diagnostics.FileVersionInfo.GetVersionInfo(filepath).FileVersion.ToString
-            Return cversion
+            Return Diagnostics.FileVersionInfo.GetVersionInfo(filepath).FileVersion
         Catch ex As Exception
             Return Nothing
         End Try
@@ -72,11 +69,10 @@ Module base
     Public Sub AddNewTip()
         Dim sTime As String = ""
         Dim tiptype As New Integer, tipOperationstype As New Integer
-        Dim getwoc As Boolean = False
-        Dim getwon As Boolean = True
+        Dim isselected As Boolean = True
         Dim value As Integer
         With Frmset
-            tiptype = setfrmset.gettipstype(.Lbltipstype.Text.ToString)
+            tiptype = setfrmset.gettipstype(.Lbltipstype.Text)
             Select Case tiptype
                 Case 1
                     If .ChkChineseDate.Checked Then
@@ -87,10 +83,10 @@ Module base
                 Case 2
                     sTime = "每天" + .DTTime.Value.ToString("HH:mm")
                 Case 3
-                    sTime = setfrmset.Getweekselect(getwon)
+                    sTime = setfrmset.Getweekselect(isselected)
                     sTime = "每周" + sTime + " " + .DTTime.Value.ToString("HH:mm")
                 Case 4
-                    sTime = "每月" + setfrmset.getdayselect(getwon) + " " + .DTTime.Value.ToString("HH:mm")
+                    sTime = "每月" + setfrmset.getdayselect(isselected) + " " + .DTTime.Value.ToString("HH:mm")
                 Case 5
                     If .ChkChineseDate.Checked Then
                         sTime = "每年" + Mid$(FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0), 6) + " " + .DTTime.Value.ToString("HH:mm")
@@ -100,8 +96,8 @@ Module base
                 Case 6
                     sTime = .DTDate.Value.ToString("yyyy/MM/dd") + " " + .DTTime.Value.ToString("HH:mm") + " " + Trim(Str(Val(.TxtCircleDay.Text))) + "/" + Trim(Str(Val(.TxtCircleHour.Text))) + "/" + Trim(Str(Val(.TxtCircleMinute.Text)))
                 Case 7
-                    getwon = True
-                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + setfrmset.getDefineSet(getwon)
+                    isselected = True
+                    sTime = .DTDate.Value.ToString("yyyy/MM/dd") + setfrmset.getDefineSet(isselected)
             End Select
 
 
@@ -153,14 +149,13 @@ Module base
     '新建操作
     Public Sub AddNewOperation()
         Dim sTime As String = ""
-        Dim temOperationstype As New Integer
-        Dim getwoc As Boolean = False
-        Dim getwon As Boolean = True
+        Dim tiptype As New Integer
+        Dim isselected As Boolean = True
         Dim value As Integer
         With Frmset
-            temOperationstype = setfrmset.gettipstype(.Lbltipstype.Text.ToString)
+            tiptype = setfrmset.gettipstype(.Lbltipstype.Text)
 
-            Select Case temOperationstype
+            Select Case tiptype
                 Case 1
                     If .ChkChineseDate.Checked Then
                         sTime = FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0) + " " + .DTTime.Value.ToString("HH:mm")
@@ -170,10 +165,10 @@ Module base
                 Case 2
                     sTime = "每天" + .DTTime.Value.ToString("HH:mm")
                 Case 3
-                    sTime = setfrmset.Getweekselect(getwon)
+                    sTime = setfrmset.Getweekselect(isselected)
                     sTime = "每周" + sTime + " " + .DTTime.Value.ToString("HH:mm")
                 Case 4
-                    sTime = "每月" + setfrmset.getdayselect(getwon) + " " + .DTTime.Value.ToString("HH:mm")
+                    sTime = "每月" + setfrmset.getdayselect(isselected) + " " + .DTTime.Value.ToString("HH:mm")
                 Case 5
                     If .ChkChineseDate.Checked Then
                         sTime = "每年" + Mid$(FrmCalendar.Cdr.ChineseDayNumberorNormal(.CBChineseDay.Text, 0), 6) + " " + .DTTime.Value.ToString("HH:mm")
@@ -197,7 +192,7 @@ Module base
             WriteINI("tips" + Trim(value), "tipstime", sTime, path)
             WriteINI("tips" + Trim(value), "tipsfoward", "0", path)
             WriteINI("tips" + Trim(value), "isvalid", "有效", path)
-            WriteINI("tips" + Trim(value), "tipstype", temOperationstype, path)
+            WriteINI("tips" + Trim(value), "tipstype", tiptype, path)
             WriteINI("tips" + Trim(value), "tipsmusic", .CBmusic.Text, path)
             WriteINI("tips" + Trim(value), "tipsmusictype", setfrmset.getcbmusictype(Trim(.Lblmusictype.Text)), path)
             WriteINI("tips" + Trim(value), "isLunarCalendar", IIf(.ChkChineseDate.Checked = True, "1", 0), path)
@@ -206,9 +201,9 @@ Module base
             WriteINI("tips" + Trim(value), "tipsinWorkday", IIf(.BtmWorkDay.Checked = True, "1", 0), path)
             With (Frmmain)
                 If tipsclass(0).name = "$&NoOneTipsNow&$" Then
-                    Dim itm2 As ListViewItem
-                    itm2 = .Lvw.Items.Add(tipsclass.Count + 1)
-                    itm2.SubItems.AddRange(New String() {Frmset.Txtname.Text, sTime, "有效", Frmset.Txttipstext.Text})
+                    Dim lstitm As ListViewItem
+                    lstitm = .Lvw.Items.Add(tipsclass.Count + 1)
+                    lstitm.SubItems.AddRange(New String() {Frmset.Txtname.Text, sTime, "有效", Frmset.Txttipstext.Text})
                 End If
             End With
             readini()
@@ -217,9 +212,9 @@ Module base
     End Sub
     '导入提醒
     Public Sub Loadtips(ByVal TipsFileName As String)
-        Dim num2 As Integer, num3 As Integer, num4 As Integer, num5 As Integer, norepeat As Integer = 0
+        Dim importnum As Integer, existnum As Integer, total As Integer, importtotal As Integer, norepeat As Integer = 0
         setfrmset.path = Application.StartupPath + "\remind.eit"
-        Dim isnorepeat As Boolean
+        Dim isrepeat As Boolean
         If File.Exists(TipsFileName) = False Then
             MsgBox("未找到导入的提醒文件")
             Exit Sub
@@ -227,18 +222,18 @@ Module base
 
 
         If GetINI("tipstotal", "total", "", path) <> "" Then
-            num4 = GetINI("tipstotal", "total", "", path)
-            If num4 < 1 Then
+            total = GetINI("tipstotal", "total", "", path)
+            If total < 1 Then
                 MsgBox("读取默认提醒文件错误，点击确定退出！")
                 Exit Sub
             End If
         Else
-            num4 = 0
+            total = 0
         End If
 
         If GetINI("tipstotal", "total", "", TipsFileName) <> "" Then
-            num5 = GetINI("tipstotal", "total", "", TipsFileName)
-            If num5 < 1 Then
+            importtotal = GetINI("tipstotal", "total", "", TipsFileName)
+            If importtotal < 1 Then
                 MsgBox("读取需导入的提醒文件错误，点击确定退出！")
                 Exit Sub
             End If
@@ -247,70 +242,70 @@ Module base
             Exit Sub
         End If
 
-        For num2 = 1 To num5
-            isnorepeat = False
-            For num3 = 1 To num4
-                If GetINI("tips" & Trim(num3), "name", "", path) = GetINI("tips" & Trim(num2), "name", "", TipsFileName) Then
-                    isnorepeat = True
+        For importnum = 1 To importtotal
+            isrepeat = False
+            For existnum = 1 To total
+                If GetINI("tips" & Trim(existnum), "name", "", path) = GetINI("tips" & Trim(importnum), "name", "", TipsFileName) Then
+                    isrepeat = True
                 End If
             Next
-            If isnorepeat = False Then
+            If isrepeat = False Then
                 norepeat += 1
-                If GetINI("tips" & Trim(num2), "tipssort", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipssort", GetINI("tips" & Trim(num2), "tipssort", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipssort", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipssort", GetINI("tips" & Trim(importnum), "tipssort", "", TipsFileName), path)
                 End If
 
-                If GetINI("tips" & Trim(num2), "name", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "name", GetINI("tips" & Trim(num2), "name", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "name", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "name", GetINI("tips" & Trim(importnum), "name", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipstext", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipstext", GetINI("tips" & Trim(num2), "tipstext", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipstext", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipstext", GetINI("tips" & Trim(importnum), "tipstext", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipstime", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipstime", GetINI("tips" & Trim(num2), "tipstime", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipstime", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipstime", GetINI("tips" & Trim(importnum), "tipstime", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipsfoward", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsfoward", GetINI("tips" & Trim(num2), "tipsfoward", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipsfoward", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsfoward", GetINI("tips" & Trim(importnum), "tipsfoward", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "isvalid", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "isvalid", GetINI("tips" & Trim(num2), "isvalid", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "isvalid", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "isvalid", GetINI("tips" & Trim(importnum), "isvalid", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipstype", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipstype", GetINI("tips" & Trim(num2), "tipstype", "", TipsFileName), path)
-                End If
-
-                If GetINI("tips" & Trim(num2), "tipsmusic", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsmusic", GetINI("tips" & Trim(num2), "tipsmusic", "", TipsFileName), path)
-                End If
-                If GetINI("tips" & Trim(num2), "tipsmusictype", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsmusictype", GetINI("tips" & Trim(num2), "tipsmusictype", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipstype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipstype", GetINI("tips" & Trim(importnum), "tipstype", "", TipsFileName), path)
                 End If
 
-                If GetINI("tips" & Trim(num2), "Operationstype", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "Operationstype", GetINI("tips" & Trim(num2), "Operationstype", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipsmusic", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsmusic", GetINI("tips" & Trim(importnum), "tipsmusic", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "OperationsTipsEarly", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsTipsEarly", GetINI("tips" & Trim(num2), "OperationsTipsEarly", "", TipsFileName), path)
-                End If
-                If GetINI("tips" & Trim(num2), "OperationsCommand", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsCommand", GetINI("tips" & Trim(num2), "OperationsCommand", "", TipsFileName), path)
-                End If
-                If GetINI("tips" & Trim(num2), "OperationsCommandArg", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "OperationsCommandArg", GetINI("tips" & Trim(num2), "OperationsCommandArg", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipsmusictype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsmusictype", GetINI("tips" & Trim(importnum), "tipsmusictype", "", TipsFileName), path)
                 End If
 
-                If GetINI("tips" & Trim(num2), "isLunarCalendar", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "isLunarCalendar", GetINI("tips" & Trim(num2), "isLunarCalendar", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "Operationstype", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "Operationstype", GetINI("tips" & Trim(importnum), "Operationstype", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(importnum), "OperationsTipsEarly", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "OperationsTipsEarly", GetINI("tips" & Trim(importnum), "OperationsTipsEarly", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(importnum), "OperationsCommand", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "OperationsCommand", GetINI("tips" & Trim(importnum), "OperationsCommand", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(importnum), "OperationsCommandArg", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "OperationsCommandArg", GetINI("tips" & Trim(importnum), "OperationsCommandArg", "", TipsFileName), path)
                 End If
 
-                If GetINI("tips" & Trim(num2), "tipsinLawHoliday", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinLawHoliday", GetINI("tips" & Trim(num2), "tipsinLawHoliday", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "isLunarCalendar", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "isLunarCalendar", GetINI("tips" & Trim(importnum), "isLunarCalendar", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipsinWeekends", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinWeekends", GetINI("tips" & Trim(num2), "tipsinWeekends", "", TipsFileName), path)
+
+                If GetINI("tips" & Trim(importnum), "tipsinLawHoliday", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsinLawHoliday", GetINI("tips" & Trim(importnum), "tipsinLawHoliday", "", TipsFileName), path)
                 End If
-                If GetINI("tips" & Trim(num2), "tipsinWorkday", "", TipsFileName) <> "" Then
-                    WriteINI("tips" & Trim(num4 + norepeat), "tipsinWorkday", GetINI("tips" & Trim(num2), "tipsinWorkday", "", TipsFileName), path)
+                If GetINI("tips" & Trim(importnum), "tipsinWeekends", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsinWeekends", GetINI("tips" & Trim(importnum), "tipsinWeekends", "", TipsFileName), path)
+                End If
+                If GetINI("tips" & Trim(importnum), "tipsinWorkday", "", TipsFileName) <> "" Then
+                    WriteINI("tips" & Trim(total + norepeat), "tipsinWorkday", GetINI("tips" & Trim(importnum), "tipsinWorkday", "", TipsFileName), path)
                 End If
             End If
 
@@ -319,17 +314,17 @@ Module base
             MsgBox("需导入提醒均与现有提醒重名，未导入！")
             Exit Sub
         End If
-        WriteINI("tipstotal", "total", Trim(num4 + norepeat), path)
+        WriteINI("tipstotal", "total", Trim(total + norepeat), path)
         readSettingInI()
         readini()
         MsgBox("导入完成！")
     End Sub
     '读取配置文件内容并填入主窗体
     Public Sub readini()
-        Dim btm3 As ListViewItem
+        Dim lstitm As ListViewItem
         Dim path As String
 
-        Dim num4 As New Integer
+        Dim total As New Integer
         With Frmmain
             .Lvw.Sorting = SortOrder.None
             .Lvw.Items.Clear()
@@ -341,209 +336,209 @@ Module base
             End If
 
             If GetINI("tipstotal", "total", "", path) <> "" Then
-                num4 = GetINI("tipstotal", "total", "", path)
-                If num4 < 1 Then
+                total = GetINI("tipstotal", "total", "", path)
+                If total < 1 Then
                     ReDim Preserve tipsclass(0)
                     tipsclass(0) = New tips
                     tipsclass(0).name = "$&NoOneTipsNow&$"
                 Else
-                    ReDim Preserve tipsclass(num4 - 1)
-                    For num5 As Integer = 0 To num4 - 1
-                        tipsclass(num5) = New tips
+                    ReDim Preserve tipsclass(total - 1)
+                    For itm As Integer = 0 To total - 1
+                        tipsclass(itm) = New tips
 
-                        If GetINI("tips" & Trim(num5 + 1), " isLunarCalendar", "", path) <> "" Then
-                            If GetINI("tips" & Trim(num5 + 1), " isLunarCalendar", "", path) = "1" Then
-                                tipsclass(num5).isLunarCalendar = True
+                        If GetINI("tips" & Trim(itm + 1), " isLunarCalendar", "", path) <> "" Then
+                            If GetINI("tips" & Trim(itm + 1), " isLunarCalendar", "", path) = "1" Then
+                                tipsclass(itm).isLunarCalendar = True
                             Else
-                                tipsclass(num5).isLunarCalendar = False
+                                tipsclass(itm).isLunarCalendar = False
                             End If
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipssort", "", path) <> "" Then
-                            tipsclass(num5).tipssort = GetINI("tips" & Trim(num5 + 1), "tipssort", "", path)
+                        If GetINI("tips" & Trim(itm + 1), "tipssort", "", path) <> "" Then
+                            tipsclass(itm).tipssort = GetINI("tips" & Trim(itm + 1), "tipssort", "", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "name", "", path) <> "" Then
-                            tipsclass(num5).name = GetINI("tips" & Trim(num5 + 1), "name", "", path)
+                        If GetINI("tips" & Trim(itm + 1), "name", "", path) <> "" Then
+                            tipsclass(itm).name = GetINI("tips" & Trim(itm + 1), "name", "", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipstext", "", path) <> "" Then
-                            tipsclass(num5).tipstext = GetINI("tips" & Trim(num5 + 1), "tipstext", "", path)
+                        If GetINI("tips" & Trim(itm + 1), "tipstext", "", path) <> "" Then
+                            tipsclass(itm).tipstext = GetINI("tips" & Trim(itm + 1), "tipstext", "", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipsfoward", "", path) <> "" Then
-                            tipsclass(num5).tipsfoward = GetINI("tips" & Trim(num5 + 1), "tipsfoward", "", path)
+                        If GetINI("tips" & Trim(itm + 1), "tipsfoward", "", path) <> "" Then
+                            tipsclass(itm).tipsfoward = GetINI("tips" & Trim(itm + 1), "tipsfoward", "", path)
                         End If
 
 
-                        If GetINI("tips" & Trim(num5 + 1), "isvalid", "", path) <> "" Then
-                            tipsclass(num5).isvalid = GetINI("tips" & Trim(num5 + 1), "isvalid", "", path)
+                        If GetINI("tips" & Trim(itm + 1), "isvalid", "", path) <> "" Then
+                            tipsclass(itm).isvalid = GetINI("tips" & Trim(itm + 1), "isvalid", "", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipstype", "", path) <> "" Then
-                            tipsclass(num5).tipstype = GetINI("tips" & Trim(num5 + 1), "tipstype", "", path)
-                            Select Case tipsclass(num5).tipstype
+                        If GetINI("tips" & Trim(itm + 1), "tipstype", "", path) <> "" Then
+                            tipsclass(itm).tipstype = GetINI("tips" & Trim(itm + 1), "tipstype", "", path)
+                            Select Case tipsclass(itm).tipstype
                                 Case 3
-                                    If GetINI("tips" & Trim(num5 + 1), "tipstime", "", path) <> "" Then
-                                        tipsclass(num5).tipstime = GetINI("tips" & Trim(num5 + 1), "tipstime", "", path)
+                                    If GetINI("tips" & Trim(itm + 1), "tipstime", "", path) <> "" Then
+                                        tipsclass(itm).tipstime = GetINI("tips" & Trim(itm + 1), "tipstime", "", path)
                                     End If
                                 Case Else
-                                    If GetINI("tips" & Trim(num5 + 1), "tipstime", "", path) <> "" Then
-                                        tipsclass(num5).tipstime = GetINI("tips" & Trim(num5 + 1), "tipstime", "", path)
+                                    If GetINI("tips" & Trim(itm + 1), "tipstime", "", path) <> "" Then
+                                        tipsclass(itm).tipstime = GetINI("tips" & Trim(itm + 1), "tipstime", "", path)
                                     End If
                             End Select
 
                         End If
 
-                        If tipsclass(num5).tipssort = 3 Then '读取操作类
-                            If GetINI("tips" & Trim(num5 + 1), "Operationstype", "", path) <> "" Then
-                                tipsclass(num5).Operationstype = GetINI("tips" & Trim(num5 + 1), "Operationstype", "", path)
-                                Select Case tipsclass(num5).Operationstype
+                        If tipsclass(itm).tipssort = 3 Then '读取操作类
+                            If GetINI("tips" & Trim(itm + 1), "Operationstype", "", path) <> "" Then
+                                tipsclass(itm).Operationstype = GetINI("tips" & Trim(itm + 1), "Operationstype", "", path)
+                                Select Case tipsclass(itm).Operationstype
                                     Case 1
-                                        If GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path) <> "" Then
-                                            tipsclass(num5).OperationsCommand = GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path)
-                                            If File.Exists(tipsclass(num5).OperationsCommand) Then
-                                                Debug.WriteLine(tipsclass(num5).OperationsCommand)
+                                        If GetINI("tips" & Trim(itm + 1), "OperationsCommand", "", path) <> "" Then
+                                            tipsclass(itm).OperationsCommand = GetINI("tips" & Trim(itm + 1), "OperationsCommand", "", path)
+                                            If File.Exists(tipsclass(itm).OperationsCommand) Then
+                                                Debug.WriteLine(tipsclass(itm).OperationsCommand)
 
                                             Else
-                                                Debug.WriteLine(tipsclass(num5).OperationsCommand + "找不到")
-                                                If tipsclass(num5).isvalid <> "暂停" Then
-                                                    result = MessageBox.Show("定时打开操作未找到'" & tipsclass(num5).OperationsCommand & "'！已暂停该任务，还请及时修改！", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                                    tipsclass(num5).isvalid = "暂停"
-                                                    WriteINI("tips" & Trim(num5 + 1), "isvalid", "暂停", path)
+                                                Debug.WriteLine(tipsclass(itm).OperationsCommand + "找不到")
+                                                If tipsclass(itm).isvalid <> "暂停" Then
+                                                    result = MessageBox.Show("定时打开操作未找到'" & tipsclass(itm).OperationsCommand & "'！已暂停该任务，还请及时修改！", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                                    tipsclass(itm).isvalid = "暂停"
+                                                    WriteINI("tips" & Trim(itm + 1), "isvalid", "暂停", path)
                                                 End If
 
                                             End If
-                                            If GetINI("tips" & Trim(num5 + 1), "OperationsCommandArg", "", path) <> "" Then
-                                                tipsclass(num5).OperationsCommandArg = GetINI("tips" & Trim(num5 + 1), "OperationsCommandArg", "", path)
+                                            If GetINI("tips" & Trim(itm + 1), "OperationsCommandArg", "", path) <> "" Then
+                                                tipsclass(itm).OperationsCommandArg = GetINI("tips" & Trim(itm + 1), "OperationsCommandArg", "", path)
                                             End If
                                         End If
                                     Case 2
-                                        If GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path) <> "" Then
-                                            tipsclass(num5).OperationsCommand = GetINI("tips" & Trim(num5 + 1), "OperationsCommand", "", path)
-                                            tipsclass(num5).OperationsCommandArg = ""
+                                        If GetINI("tips" & Trim(itm + 1), "OperationsCommand", "", path) <> "" Then
+                                            tipsclass(itm).OperationsCommand = GetINI("tips" & Trim(itm + 1), "OperationsCommand", "", path)
+                                            tipsclass(itm).OperationsCommandArg = ""
                                         End If
                                     Case Else
-                                        tipsclass(num5).OperationsCommand = ""
-                                        tipsclass(num5).OperationsCommandArg = ""
+                                        tipsclass(itm).OperationsCommand = ""
+                                        tipsclass(itm).OperationsCommandArg = ""
                                 End Select
                             End If
 
-                            If GetINI("tips" & Trim(num5 + 1), "OperationsTipsEarly", "", path) <> "" Then
-                                If GetINI("tips" & Trim(num5 + 1), "OperationsTipsEarly", "", path) = "1" Then
-                                    tipsclass(num5).OperationsTipsEarly = True
+                            If GetINI("tips" & Trim(itm + 1), "OperationsTipsEarly", "", path) <> "" Then
+                                If GetINI("tips" & Trim(itm + 1), "OperationsTipsEarly", "", path) = "1" Then
+                                    tipsclass(itm).OperationsTipsEarly = True
                                 Else
-                                    tipsclass(num5).OperationsTipsEarly = False
+                                    tipsclass(itm).OperationsTipsEarly = False
                                 End If
                             End If
                         End If
 
-                        If (tipsclass(num5).tipssort = 3 And tipsclass(num5).OperationsTipsEarly = True) Or tipsclass(num5).tipssort = 1 Then   '读取提醒类
-                            If GetINI("tips" & Trim(num5 + 1), " tipsmusic", "", path) <> "" Then
-                                tipsclass(num5).tipsmusic = GetINI("tips" & Trim(num5 + 1), " tipsmusic", "", path)
-                                tipsclass(num5).tipstempmusic = sFileCopy(tipsclass(num5).tipsmusic)
+                        If (tipsclass(itm).tipssort = 3 And tipsclass(itm).OperationsTipsEarly = True) Or tipsclass(itm).tipssort = 1 Then   '读取提醒类
+                            If GetINI("tips" & Trim(itm + 1), " tipsmusic", "", path) <> "" Then
+                                tipsclass(itm).tipsmusic = GetINI("tips" & Trim(itm + 1), " tipsmusic", "", path)
+                                tipsclass(itm).tipstempmusic = sFileCopy(tipsclass(itm).tipsmusic)
                             End If
 
-                            If GetINI("tips" & Trim(num5 + 1), " tipsmusictype", "", path) <> "" Then
-                                tipsclass(num5).tipsmusictype = GetINI("tips" & Trim(num5 + 1), " tipsmusictype", "", path)
+                            If GetINI("tips" & Trim(itm + 1), " tipsmusictype", "", path) <> "" Then
+                                tipsclass(itm).tipsmusictype = GetINI("tips" & Trim(itm + 1), " tipsmusictype", "", path)
                             End If
 
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "", path) <> "" Then
-                            If GetINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "", path) = "1" Then
-                                tipsclass(num5).TipsLawHoliday = True
+                        If GetINI("tips" & Trim(itm + 1), "tipsinLawHoliday", "", path) <> "" Then
+                            If GetINI("tips" & Trim(itm + 1), "tipsinLawHoliday", "", path) = "1" Then
+                                tipsclass(itm).TipsLawHoliday = True
                             Else
-                                tipsclass(num5).TipsLawHoliday = False
+                                tipsclass(itm).TipsLawHoliday = False
                             End If
                         Else
-                            tipsclass(num5).TipsLawHoliday = True
-                            WriteINI("tips" & Trim(num5 + 1), "tipsinLawHoliday", "1", path)
+                            tipsclass(itm).TipsLawHoliday = True
+                            WriteINI("tips" & Trim(itm + 1), "tipsinLawHoliday", "1", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipsinWeekends", "", path) <> "" Then
-                            If GetINI("tips" & Trim(num5 + 1), "tipsinWeekends", "", path) = "1" Then
-                                tipsclass(num5).TipsWeekends = True
+                        If GetINI("tips" & Trim(itm + 1), "tipsinWeekends", "", path) <> "" Then
+                            If GetINI("tips" & Trim(itm + 1), "tipsinWeekends", "", path) = "1" Then
+                                tipsclass(itm).TipsWeekends = True
                             Else
-                                tipsclass(num5).TipsWeekends = False
+                                tipsclass(itm).TipsWeekends = False
                             End If
                         Else
-                            tipsclass(num5).TipsWeekends = True
-                            WriteINI("tips" & Trim(num5 + 1), "tipsinWeekends", "1", path)
+                            tipsclass(itm).TipsWeekends = True
+                            WriteINI("tips" & Trim(itm + 1), "tipsinWeekends", "1", path)
                         End If
 
-                        If GetINI("tips" & Trim(num5 + 1), "tipsinWorkday", "", path) <> "" Then
-                            If GetINI("tips" & Trim(num5 + 1), "tipsinWorkday", "", path) = "1" Then
-                                tipsclass(num5).TipsWorkday = True
+                        If GetINI("tips" & Trim(itm + 1), "tipsinWorkday", "", path) <> "" Then
+                            If GetINI("tips" & Trim(itm + 1), "tipsinWorkday", "", path) = "1" Then
+                                tipsclass(itm).TipsWorkday = True
                             Else
-                                tipsclass(num5).TipsWorkday = False
+                                tipsclass(itm).TipsWorkday = False
                             End If
                         Else
-                            tipsclass(num5).TipsWorkday = True
-                            WriteINI("tips" & Trim(num5 + 1), "tipsinWorkday", "1", path)
+                            tipsclass(itm).TipsWorkday = True
+                            WriteINI("tips" & Trim(itm + 1), "tipsinWorkday", "1", path)
                         End If
-                        tipsclass(num5).Tipsshow = ShowTipsToday(num5)
-                        tipsclass(num5).isGetType6Time = False
-                        tipsclass(num5).isGetType7Time = False
+                        tipsclass(itm).Tipsshow = ShowTipsToday(itm)
+                        tipsclass(itm).isGetType6Time = False
+                        tipsclass(itm).isGetType7Time = False
                         With (Frmmain)
-                            If tipsclass(num5).tipstype = 1 Then
-                                If tipsclass(num5).isLunarCalendar Then
-                                    If tipsclass(num5).isvalid <> "暂停" Then
-                                        If Date.Compare(CType(FrmCalendar.Cdr.CtoGDay2(tipsclass(num5).tipstime.Substring(0, InStr(tipsclass(num5).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(num5).tipstime.Substring(InStr(tipsclass(num5).tipstime, " ")) + ":00", Date), Now) > 0 Then
-                                            tipsclass(num5).isvalid = "有效"
+                            If tipsclass(itm).tipstype = 1 Then
+                                If tipsclass(itm).isLunarCalendar Then
+                                    If tipsclass(itm).isvalid <> "暂停" Then
+                                        If Date.Compare(CType(FrmCalendar.Cdr.CtoGDay2(tipsclass(itm).tipstime.Substring(0, InStr(tipsclass(itm).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(itm).tipstime.Substring(InStr(tipsclass(itm).tipstime, " ")) + ":00", Date), Now) > 0 Then
+                                            tipsclass(itm).isvalid = "有效"
                                         Else
-                                            tipsclass(num5).isvalid = "过期"
+                                            tipsclass(itm).isvalid = "过期"
                                         End If
                                     End If
                                 Else
-                                    If tipsclass(num5).isvalid <> "暂停" Then
-                                        If Date.Compare(CType(tipsclass(num5).tipstime, Date), Now) > 0 Then
-                                            tipsclass(num5).isvalid = "有效"
+                                    If tipsclass(itm).isvalid <> "暂停" Then
+                                        If Date.Compare(CType(tipsclass(itm).tipstime, Date), Now) > 0 Then
+                                            tipsclass(itm).isvalid = "有效"
                                         Else
-                                            tipsclass(num5).isvalid = "过期"
+                                            tipsclass(itm).isvalid = "过期"
                                         End If
                                     End If
                                 End If
-                                WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                                WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                             End If
-                            If tipsclass(num5).tipstype = 7 Then
-                                If tipsclass(num5).isvalid <> "暂停" Then
-                                    If Type7isvalid(tipsclass(num5).tipstime) Then
+                            If tipsclass(itm).tipstype = 7 Then
+                                If tipsclass(itm).isvalid <> "暂停" Then
+                                    If Type7isvalid(tipsclass(itm).tipstime) Then
 
-                                        tipsclass(num5).isvalid = "过期"
-                                        WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                                        tipsclass(itm).isvalid = "过期"
+                                        WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                                     Else
-                                        tipsclass(num5).isvalid = "有效"
-                                        WriteINI("tips" & Trim(num5 + 1), "isvalid", tipsclass(num5).isvalid, path)
+                                        tipsclass(itm).isvalid = "有效"
+                                        WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                                     End If
 
                                 End If
 
                             End If
 
-                            If tipsclass(num5).tipssort = 1 Then
-                                btm3 = .Lvw.Items.Add(num5 + 1)
+                            If tipsclass(itm).tipssort = 1 Then
+                                lstitm = .Lvw.Items.Add(itm + 1)
                             Else
-                                btm3 = .LvwOperation.Items.Add(num5 + 1)
+                                lstitm = .LvwOperation.Items.Add(itm + 1)
                             End If
 
-                            btm3.SubItems.AddRange(New String() {tipsclass(num5).name, tipsclass(num5).tipstime, tipsclass(num5).isvalid, tipsclass(num5).tipstext})
-                            If tipsclass(num5).tipstype = 1 Or tipsclass(num5).tipstype = 4 Or tipsclass(num5).tipstype = 5 Then
-                                If tipsclass(num5).isLunarCalendar Then
-                                    If tipsclass(num5).tipssort = 1 Then
+                            lstitm.SubItems.AddRange(New String() {tipsclass(itm).name, tipsclass(itm).tipstime, tipsclass(itm).isvalid, tipsclass(itm).tipstext})
+                            If tipsclass(itm).tipstype = 1 Or tipsclass(itm).tipstype = 4 Or tipsclass(itm).tipstype = 5 Then
+                                If tipsclass(itm).isLunarCalendar Then
+                                    If tipsclass(itm).tipssort = 1 Then
                                         .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.CornflowerBlue
                                     Else
                                         .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.CornflowerBlue
                                     End If
                                 Else
-                                    If tipsclass(num5).tipssort = 1 Then
+                                    If tipsclass(itm).tipssort = 1 Then
                                         .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.Black
                                     Else
                                         .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.Black
                                     End If
                                 End If
                             Else
-                                If tipsclass(num5).tipssort = 1 Then
+                                If tipsclass(itm).tipssort = 1 Then
                                     .Lvw.Items(.Lvw.Items.Count - 1).ForeColor = Color.Black
                                 Else
                                     .LvwOperation.Items(.LvwOperation.Items.Count - 1).ForeColor = Color.Black
@@ -566,14 +561,14 @@ Module base
     End Sub
 
     Public Sub readSettingInI()
-        Dim ss As String, path2 As String
+        Dim setting As String, path2 As String
         With Frmmain
             path2 = Application.StartupPath + "\setting.ini" '更新path2
             Dim info As New FileInfo(path2)
             If info.Exists Then
                 If GetINI("Options", "Autostart", "", path2) <> "" Then
-                    ss = GetINI("Options", "Autostart", "", path2)
-                    If ss = "1" Then
+                    setting = GetINI("Options", "Autostart", "", path2)
+                    If setting = "1" Then
                         .mnuAutoStart.Checked = True
                         .ChkAutoload.Checked = True
                     Else
@@ -587,8 +582,8 @@ Module base
                 End If
 
                 If GetINI("Options", "oldtips", "", path2) <> "" Then
-                    ss = GetINI("Options", "oldtips", "", path2)
-                    If ss = "1" Then
+                    setting = GetINI("Options", "oldtips", "", path2)
+                    If setting = "1" Then
                         .Chkoldtips.Checked = True
                     Else
                         .Chkoldtips.Checked = False
@@ -600,8 +595,8 @@ Module base
                 End If
 
                 If GetINI("Options", "TipStartPosition", "", path2) <> "" Then
-                    ss = GetINI("Options", "TipStartPosition", "", path2)
-                    Select Case ss
+                    setting = GetINI("Options", "TipStartPosition", "", path2)
+                    Select Case setting
                         Case "1"
                             .CbTipStartPosition.SelectedIndex = 0
                             .CbTipStartPosition.Text = .CbTipStartPosition.Items(0)
@@ -1024,12 +1019,12 @@ Module base
     Public Function GetType6Time(ByVal typetime As String, ByVal itm As Integer) As Date
 
         Dim lastday As Integer, lasthour As Integer, lastminute As Integer
-        Dim t2time As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
+        Dim cycle As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
 
-        lastday = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
-        t2time = Mid$(t2time, InStr(t2time, "/") + 1)
-        lasthour = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
-        lastminute = Int(Mid$(t2time, InStr(t2time, "/") + 1))
+        lastday = Int(Mid$(cycle, 1, InStr(cycle, "/") - 1))
+        cycle = Mid$(cycle, InStr(cycle, "/") + 1)
+        lasthour = Int(Mid$(cycle, 1, InStr(cycle, "/") - 1))
+        lastminute = Int(Mid$(cycle, InStr(cycle, "/") + 1))
         GetType6Time = Mid$(typetime, 1, InStrRev(typetime, " ") - 1) & ":00"
 
         Do Until Date.Compare(GetType6Time, Now) >= 0
@@ -1044,12 +1039,12 @@ Module base
     Public Function GetType6LastTime(ByVal typetime As String) As Boolean
 
         Dim lastday As Integer, lasthour As Integer, lastminute As Integer
-        Dim t2time As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
+        Dim cycle As String = Mid$(typetime, InStrRev(typetime, " ") + 1)
 
-        lastday = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
-        t2time = Mid$(t2time, InStr(t2time, "/") + 1)
-        lasthour = Int(Mid$(t2time, 1, InStr(t2time, "/") - 1))
-        lastminute = Int(Mid$(t2time, InStr(t2time, "/") + 1))
+        lastday = Int(Mid$(cycle, 1, InStr(cycle, "/") - 1))
+        cycle = Mid$(cycle, InStr(cycle, "/") + 1)
+        lasthour = Int(Mid$(cycle, 1, InStr(cycle, "/") - 1))
+        lastminute = Int(Mid$(cycle, InStr(cycle, "/") + 1))
         Dim itime As Date = Mid$(typetime, 1, InStrRev(typetime, " ") - 1) & ":00"
         Do Until Date.Compare(itime, Now) >= 0
             itime = itime.AddDays(lastday)
@@ -1070,26 +1065,26 @@ Module base
     '获取7类下次提醒时间
     Public Function GetType7Time(ByVal typetime As String, ByVal itm As Integer) As Date
         Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
-        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim restrules As String = Mid$(typetime, InStr(typetime, "|") + 1)
         Dim ilastday As Integer
         Dim ilasthour As Integer
         Dim ilastminute As Integer
-        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
-        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
-        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
-        GetType7Time = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
-        Do While InStr(t2time, "|") > 0
-            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
-            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
-            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
+        Dim rule As String = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+        Dim fromtime As String = Mid$(rule, InStr(rule, " ") + 1)
+        Dim fromflag As String = Mid$(fromtime, InStr(fromtime, " ") + 1)
+        Dim ruletext As String = Mid$(fromflag, InStr(fromflag, " ") + 1)
+        GetType7Time = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(fromtime, 1, InStr(fromtime, " ") - 1), Date)
+        Do While InStr(restrules, "|") > 0
+            rule = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+            fromtime = Mid$(rule, InStr(rule, " ") + 1)
+            fromflag = Mid$(fromtime, InStr(fromtime, " ") + 1)
+            ruletext = Mid$(fromflag, InStr(fromflag, " ") + 1)
 
-            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
-            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
-            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
+            ilastday = If(InStr(rule, "天") = 0, 0, Int(Mid$(rule, 1, InStr(rule, "天") - 1)))
+            ilasthour = If(InStr(rule, "时") = 0, 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "时") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "时") - 1 - InStr(rule, "天")))))
+            ilastminute = If(InStr(rule, "分") = 0, 0, If(InStr(rule, "时") = 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "分") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "分") - 1 - InStr(rule, "天")))), Int(Mid$(rule, InStr(rule, "时") + 1, InStr(rule, "分") - 1 - InStr(rule, "时")))))
 
-            If Mid$(t5time, 1, InStr(t5time, " ") - 1) = "0" Then
+            If Mid$(fromflag, 1, InStr(fromflag, " ") - 1) = "0" Then
                 isType7tip = False
             Else
                 isType7tip = True
@@ -1098,11 +1093,11 @@ Module base
             GetType7Time = GetType7Time.AddDays(ilastday)
             GetType7Time = GetType7Time.AddHours(ilasthour)
             GetType7Time = GetType7Time.AddMinutes(ilastminute)
-            Type7tiptext = t6time
+            Type7tiptext = ruletext
             If Date.Compare(GetType7Time, Now) >= 0 Then
                 Exit Do
             End If
-            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+            restrules = Mid$(restrules, InStr(restrules, "|") + 1)
         Loop
         tipsclass(itm).isGetType7Time = True
         tipsclass(itm).isType7tip = isType7tip
@@ -1114,30 +1109,30 @@ Module base
         Dim istip As Boolean = False
         Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
         Dim ttime As Date
-        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
-        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
-        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
-        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
+        Dim restrules As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim rule As String = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+        Dim fromtime As String = Mid$(rule, InStr(rule, " ") + 1)
+        Dim fromflag As String = Mid$(fromtime, InStr(fromtime, " ") + 1)
+        Dim ruletext As String = Mid$(fromflag, InStr(fromflag, " ") + 1)
         Dim ilastday As Integer
         Dim ilasthour As Integer
         Dim ilastminute As Integer
-        ttime = CType(itime & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
-        Do While InStr(t2time, "|") > 0
-            If t2time = Mid$(typetime, InStr(typetime, "|") + 1) Then
+        ttime = CType(itime & " " & Mid$(fromtime, 1, InStr(fromtime, " ") - 1), Date)
+        Do While InStr(restrules, "|") > 0
+            If restrules = Mid$(typetime, InStr(typetime, "|") + 1) Then
                 istip = True
             Else
                 istip = False
             End If
 
-            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
-            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
-            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
-            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
-            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
-            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
-            If Mid$(t5time, 1, InStr(t5time, " ") - 1) = "0" Then
+            rule = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+            fromtime = Mid$(rule, InStr(rule, " ") + 1)
+            fromflag = Mid$(fromtime, InStr(fromtime, " ") + 1)
+            ruletext = Mid$(fromflag, InStr(fromflag, " ") + 1)
+            ilastday = If(InStr(rule, "天") = 0, 0, Int(Mid$(rule, 1, InStr(rule, "天") - 1)))
+            ilasthour = If(InStr(rule, "时") = 0, 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "时") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "时") - 1 - InStr(rule, "天")))))
+            ilastminute = If(InStr(rule, "分") = 0, 0, If(InStr(rule, "时") = 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "分") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "分") - 1 - InStr(rule, "天")))), Int(Mid$(rule, InStr(rule, "时") + 1, InStr(rule, "分") - 1 - InStr(rule, "时")))))
+            If Mid$(fromflag, 1, InStr(fromflag, " ") - 1) = "0" Then
                 isType7tip = False
             Else
                 isType7tip = True
@@ -1146,7 +1141,7 @@ Module base
             ttime = ttime.AddDays(ilastday)
             ttime = ttime.AddHours(ilasthour)
             ttime = ttime.AddMinutes(ilastminute)
-            Type7tiptext = t6time
+            Type7tiptext = ruletext
             If Date.Compare(ttime, Now) >= 0 Then
                 If istip = True Then
                     Return False
@@ -1154,11 +1149,11 @@ Module base
                     ttime = ttime.AddMinutes(0 - ilastminute)
                     ttime = ttime.AddHours(0 - ilasthour)
                     ttime = ttime.AddDays(0 - ilastday)
-                    Type7tiptext = t6time
+                    Type7tiptext = ruletext
                     Return True
                 End If
             End If
-            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+            restrules = Mid$(restrules, InStr(restrules, "|") + 1)
         Loop
         Return True
     End Function
@@ -1166,27 +1161,27 @@ Module base
     Public Function Type7isvalid(ByVal typetime As String) As Boolean
         Dim itime As Date = CType(Mid$(typetime, 1, InStr(typetime, "|") - 1), Date)
         Dim ttime As Date
-        Dim t2time As String = Mid$(typetime, InStr(typetime, "|") + 1)
+        Dim restrules As String = Mid$(typetime, InStr(typetime, "|") + 1)
         Dim ilastday As Integer
         Dim ilasthour As Integer
         Dim ilastminute As Integer
-        Dim t3time As String = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-        Dim t4time As String = Mid$(t3time, InStr(t3time, " ") + 1)
-        Dim t5time As String = Mid$(t4time, InStr(t4time, " ") + 1)
-        Dim t6time As String = Mid$(t5time, InStr(t5time, " ") + 1)
-        ttime = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(t4time, 1, InStr(t4time, " ") - 1), Date)
-        Do While InStr(t2time, "|") > 0
-            t3time = Mid$(t2time, 1, InStr(t2time, "|") - 1)
-            t4time = Mid$(t3time, InStr(t3time, " ") + 1)
-            t5time = Mid$(t4time, InStr(t4time, " ") + 1)
-            t6time = Mid$(t5time, InStr(t5time, " ") + 1)
-            ilastday = If(InStr(t3time, "天") = 0, 0, Int(Mid$(t3time, 1, InStr(t3time, "天") - 1)))
-            ilasthour = If(InStr(t3time, "时") = 0, 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "时") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "时") - 1 - InStr(t3time, "天")))))
-            ilastminute = If(InStr(t3time, "分") = 0, 0, If(InStr(t3time, "时") = 0, If(InStr(t3time, "天") = 0, Int(Mid$(t3time, 1, InStr(t3time, "分") - 1)), Int(Mid$(t3time, InStr(t3time, "天") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "天")))), Int(Mid$(t3time, InStr(t3time, "时") + 1, InStr(t3time, "分") - 1 - InStr(t3time, "时")))))
+        Dim rule As String = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+        Dim fromtime As String = Mid$(rule, InStr(rule, " ") + 1)
+        Dim fromflag As String = Mid$(fromtime, InStr(fromtime, " ") + 1)
+        Dim ruletext As String = Mid$(fromflag, InStr(fromflag, " ") + 1)
+        ttime = CType(itime.ToString("yyyy/MM/dd") & " " & Mid$(fromtime, 1, InStr(fromtime, " ") - 1), Date)
+        Do While InStr(restrules, "|") > 0
+            rule = Mid$(restrules, 1, InStr(restrules, "|") - 1)
+            fromtime = Mid$(rule, InStr(rule, " ") + 1)
+            fromflag = Mid$(fromtime, InStr(fromtime, " ") + 1)
+            ruletext = Mid$(fromflag, InStr(fromflag, " ") + 1)
+            ilastday = If(InStr(rule, "天") = 0, 0, Int(Mid$(rule, 1, InStr(rule, "天") - 1)))
+            ilasthour = If(InStr(rule, "时") = 0, 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "时") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "时") - 1 - InStr(rule, "天")))))
+            ilastminute = If(InStr(rule, "分") = 0, 0, If(InStr(rule, "时") = 0, If(InStr(rule, "天") = 0, Int(Mid$(rule, 1, InStr(rule, "分") - 1)), Int(Mid$(rule, InStr(rule, "天") + 1, InStr(rule, "分") - 1 - InStr(rule, "天")))), Int(Mid$(rule, InStr(rule, "时") + 1, InStr(rule, "分") - 1 - InStr(rule, "时")))))
             ttime = ttime.AddDays(ilastday)
             ttime = ttime.AddHours(ilasthour)
             ttime = ttime.AddMinutes(ilastminute)
-            t2time = Mid$(t2time, InStr(t2time, "|") + 1)
+            restrules = Mid$(restrules, InStr(restrules, "|") + 1)
         Loop
         If Date.Compare(ttime, Now) < 0 Then
             Return True

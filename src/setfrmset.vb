@@ -154,11 +154,11 @@ Module setfrmset
                         ' The old cycle is the last space-separated token of the stored
                         ' "yyyy/MM/dd HH:mm d/h/m" value. It is split on "/" to put back the
                         ' previous counts, and the Sub leaves without saving anything.
-                        Dim tempstr2 As String = Mid(tipsclass(itm).tipstime, InStrRev(tipsclass(itm).tipstime, " ") + 1)
-                        .TxtCircleDay.Text = Mid(tempstr2, 1, InStr(tempstr2, "/") - 1)
-                        tempstr2 = Mid(tempstr2, InStr(tempstr2, "/") + 1)
-                        .TxtCircleHour.Text = Mid(tempstr2, 1, InStr(tempstr2, "/") - 1)
-                        .TxtCircleMinute.Text = Mid(tempstr2, InStr(tempstr2, "/") + 1)
+                        Dim cycle As String = Mid(tipsclass(itm).tipstime, InStrRev(tipsclass(itm).tipstime, " ") + 1)
+                        .TxtCircleDay.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                        cycle = Mid(cycle, InStr(cycle, "/") + 1)
+                        .TxtCircleHour.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                        .TxtCircleMinute.Text = Mid(cycle, InStr(cycle, "/") + 1)
                         .TxtCircleDay.Select()
                         Exit Sub
                     End If
@@ -1174,7 +1174,7 @@ Module setfrmset
         With Frmset
             setLbltype7()
             .DTDate.Value = Mid(tipsclass(itm).tipstime, 1, InStr(tipsclass(itm).tipstime, "|") - 1)
-            Dim addtext As String = Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, "|") + 1)
+            Dim restrules As String = Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, "|") + 1)
             Dim intCounts As Integer = 1
             If .LvwDefine.Items.Count > 0 Then
                 Dim lst As ListViewItem
@@ -1185,24 +1185,24 @@ Module setfrmset
                 Next
             End If
             Dim lstitm As ListViewItem
-            Dim addtemptext, tempdymduration, temptxt As String
-            Do While (InStr(addtext, "|") > 0)
-                addtemptext = Mid(addtext, 1, InStr(addtext, "|") - 1)
-                tempdymduration = Mid(addtemptext, InStr(addtemptext, " ") + 1)
-                temptxt = Mid(tempdymduration, InStr(tempdymduration, " ") + 1)
+            Dim rule, fromtime, fromflag As String
+            Do While (InStr(restrules, "|") > 0)
+                rule = Mid(restrules, 1, InStr(restrules, "|") - 1)
+                fromtime = Mid(rule, InStr(rule, " ") + 1)
+                fromflag = Mid(fromtime, InStr(fromtime, " ") + 1)
                 ' The text is the rest of the rule, spaces and all.
-                Dim TextOnly As String = Mid(temptxt, InStr(temptxt, " ") + 1)
+                Dim TextOnly As String = Mid(fromflag, InStr(fromflag, " ") + 1)
                 lstitm = .LvwDefine.Items.Add(intCounts)
                 ' The first two fields are cut including their trailing space, and getDefineSet
                 ' trims them when saving again. A flag of "1" shows as "是"; anything else shows as
                 ' "否".
-                lstitm.SubItems.AddRange(New String() {Mid(addtemptext, 1, InStr(addtemptext, " ")), _
-                                                       Mid(tempdymduration, 1, InStr(tempdymduration, " ")), _
-                                                       If(Trim(Mid(temptxt, 1, InStr(temptxt, " "))) = "1", "是", "否"), _
+                lstitm.SubItems.AddRange(New String() {Mid(rule, 1, InStr(rule, " ")), _
+                                                       Mid(fromtime, 1, InStr(fromtime, " ")), _
+                                                       If(Trim(Mid(fromflag, 1, InStr(fromflag, " "))) = "1", "是", "否"), _
                                                        TextOnly})
-                ' After the last rule addtext is empty, so the Do condition ends the loop.
-                If InStr(addtext, "|") > 0 Then
-                    addtext = Mid(addtext, InStr(addtext, "|") + 1)
+                ' After the last rule restrules is empty, so the Do condition ends the loop.
+                If InStr(restrules, "|") > 0 Then
+                    restrules = Mid(restrules, InStr(restrules, "|") + 1)
                 Else
                     Exit Do
                 End If
@@ -1211,10 +1211,10 @@ Module setfrmset
         End With
     End Sub
     ''' <summary>
-    ''' Loads item Selectitem into Frmset and picks the layout for its type and sort. Sort 1 uses
+    ''' Loads item itm into Frmset and picks the layout for its type and sort. Sort 1 uses
     ''' the reminder layout; any other sort uses the operation layout.
     ''' </summary>
-    Public Sub SetFrmsetSetting(ByVal Selectitem As Integer)
+    Public Sub SetFrmsetSetting(ByVal itm As Integer)
         isnew = False
         Frmset.Top = Frmmain.Top + 20
         ' Places the window beside Frmmain, with a 5-pixel gap when the OS version string contains
@@ -1226,23 +1226,22 @@ Module setfrmset
         End If
         Frmset.Visible = True
         With Frmset
-            Dim ii As Integer = Selectitem
-            .Txtname.Text = tipsclass(ii).name
-            .Txttipstext.Text = tipsclass(ii).tipstext
-            If ((tipsclass(ii).tipssort = 3 And tipsclass(ii).OperationsTipsEarly) Or (tipsclass(ii).tipssort = 1)) Then
-                setcbmusic(ii)
-                setcbmusictype(ii)
+            .Txtname.Text = tipsclass(itm).name
+            .Txttipstext.Text = tipsclass(itm).tipstext
+            If ((tipsclass(itm).tipssort = 3 And tipsclass(itm).OperationsTipsEarly) Or (tipsclass(itm).tipssort = 1)) Then
+                setcbmusic(itm)
+                setcbmusictype(itm)
             End If
-            setTipsShowType(ii)
-            If tipsclass(ii).tipssort = 3 Then
-                Select Case tipsclass(ii).Operationstype
+            setTipsShowType(itm)
+            If tipsclass(itm).tipssort = 3 Then
+                Select Case tipsclass(itm).Operationstype
                     Case 1 '定时打开
                         .LblOperation.Text = "定时打开"
-                        .TxtChooseApp.Text = tipsclass(ii).OperationsCommand
-                        If tipsclass(ii).OperationsCommandArg <> "" Then .TxtOpenAppArg.Text = tipsclass(ii).OperationsCommandArg
+                        .TxtChooseApp.Text = tipsclass(itm).OperationsCommand
+                        If tipsclass(itm).OperationsCommandArg <> "" Then .TxtOpenAppArg.Text = tipsclass(itm).OperationsCommandArg
                     Case 2 '定时关闭
                         .LblOperation.Text = "定时关闭"
-                        .TxtChooseApp.Text = tipsclass(ii).OperationsCommand
+                        .TxtChooseApp.Text = tipsclass(itm).OperationsCommand
                     Case 3 '关机
                         .LblOperation.Text = "关机"
                     Case 4 '重启
@@ -1256,57 +1255,57 @@ Module setfrmset
                     Case 8 '关闭显示器
                         .LblOperation.Text = "关闭显示器"
                 End Select
-                If tipsclass(ii).OperationsTipsEarly Then
+                If tipsclass(itm).OperationsTipsEarly Then
                     .ChkWarning.Checked = True
                 Else
                     .ChkWarning.Checked = False
                 End If
             End If
-            Select Case tipsclass(ii).tipstype
+            Select Case tipsclass(itm).tipstype
                 Case 1
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype1(False)
                     Else
-                        setLbltype1(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype1(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
-                    If tipsclass(ii).isLunarCalendar Then
+                    If tipsclass(itm).isLunarCalendar Then
                         .ChkChineseDate.Checked = True
-                        .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(tipsclass(ii).tipstime.Substring(0, InStr(tipsclass(ii).tipstime, " ") - 1), 1)
+                        .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(tipsclass(itm).tipstime.Substring(0, InStr(tipsclass(itm).tipstime, " ") - 1), 1)
                         .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         .chkday31.Visible = False
                     Else
                         .ChkChineseDate.Checked = False
                         .chkday31.Visible = True
-                        .DTDate.Value = tipsclass(ii).tipstime
+                        .DTDate.Value = tipsclass(itm).tipstime
                     End If
                     ' DTTime needs a full date, so today's date is put in front of the stored
                     ' time.
-                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, InStr(tipsclass(ii).tipstime, " ") + 1)
+                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, " ") + 1)
                 Case 2
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype2(False)
                     Else
-                        setLbltype2(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype2(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
                     ' Drops "每天" and adds seconds.
-                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, 3) & ":00"
+                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(itm).tipstime, 3) & ":00"
                 Case 3
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype3(False)
                     Else
-                        setLbltype3(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype3(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
-                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, InStr(tipsclass(ii).tipstime, " ") + 1)
-                    setweekselect(tipsclass(ii).tipstime)
+                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, " ") + 1)
+                    setweekselect(tipsclass(itm).tipstime)
                 Case 4
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype4(False)
                     Else
-                        setLbltype4(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype4(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
-                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, InStr(tipsclass(ii).tipstime, " ") + 1)
-                    setdayselect(tipsclass(ii).tipstime)
-                    If tipsclass(ii).isLunarCalendar Then
+                    .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, " ") + 1)
+                    setdayselect(tipsclass(itm).tipstime)
+                    If tipsclass(itm).isLunarCalendar Then
                         .ChkChineseDate.Checked = True
                         .chkday31.Visible = False
                     Else
@@ -1314,56 +1313,56 @@ Module setfrmset
                         .chkday31.Visible = True
                     End If
                 Case 5
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype5(False)
                     Else
-                        setLbltype5(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype5(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
-                    If tipsclass(ii).isLunarCalendar Then
+                    If tipsclass(itm).isLunarCalendar Then
                         .ChkChineseDate.Checked = True
                         ' If this lunar year's date and time have passed, GetChineseDateTime(Now,
                         ' 1) plus one is used instead. Example: "每年03/01 08:00" gives "03/01" from
                         ' Mid(…, 3, 5) and "08:00" from Mid(…, 9).
-                        If CDate(FrmCalendar.Cdr.CtoGDay2(FrmCalendar.Cdr.GetChineseDateTime(Now, 1) & "/" & Mid(tipsclass(ii).tipstime, 3, 5).ToString).ToString("yyyy/MM/dd") & " " & _
-                                     Mid(tipsclass(ii).tipstime, 9)) < Now Then
+                        If CDate(FrmCalendar.Cdr.CtoGDay2(FrmCalendar.Cdr.GetChineseDateTime(Now, 1) & "/" & Mid(tipsclass(itm).tipstime, 3, 5).ToString).ToString("yyyy/MM/dd") & " " & _
+                                     Mid(tipsclass(itm).tipstime, 9)) < Now Then
                             .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(CInt(FrmCalendar.Cdr.GetChineseDateTime(Now, 1)) + 1 & _
-                                                                                          "/" & tipsclass(ii).tipstime.Substring(2, 5), 1)
+                                                                                          "/" & tipsclass(itm).tipstime.Substring(2, 5), 1)
                             .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         Else
                             .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(FrmCalendar.Cdr.GetChineseDateTime(Now, 1) & _
-                                                                                          "/" & tipsclass(ii).tipstime.Substring(2, 5), 1)
+                                                                                          "/" & tipsclass(itm).tipstime.Substring(2, 5), 1)
                             .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         End If
                         ' Only the time is taken: a lunar month and day such as 02/30 is no Gregorian date.
-                        .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(ii).tipstime, 9)
+                        .DTTime.Value = Now.ToString("yyyy/MM/dd") & " " & Mid(tipsclass(itm).tipstime, 9)
                     Else
                         .ChkChineseDate.Checked = False
                         ' For Gregorian yearly items, a date already past this year is shown in
                         ' the next year.
-                        If CDate(Now.ToString("yyyy/") & Mid(tipsclass(ii).tipstime, 3)) < Now Then
-                            .DTDate.Value = Now.Year + 1 & "/" & Mid(tipsclass(ii).tipstime, 3)
+                        If CDate(Now.ToString("yyyy/") & Mid(tipsclass(itm).tipstime, 3)) < Now Then
+                            .DTDate.Value = Now.Year + 1 & "/" & Mid(tipsclass(itm).tipstime, 3)
                         Else
-                            .DTDate.Value = Now.ToString("yyyy/") & Mid(tipsclass(ii).tipstime, 3)
+                            .DTDate.Value = Now.ToString("yyyy/") & Mid(tipsclass(itm).tipstime, 3)
                         End If
-                        .DTTime.Value = Now.ToString("yyyy/") & Mid(tipsclass(ii).tipstime, 3)
+                        .DTTime.Value = Now.ToString("yyyy/") & Mid(tipsclass(itm).tipstime, 3)
                     End If
                 Case 6
-                    If tipsclass(ii).tipssort = 1 Then
+                    If tipsclass(itm).tipssort = 1 Then
                         setLbltype6(False)
                     Else
-                        setLbltype6(True, getOperationText(tipsclass(ii).Operationstype))
+                        setLbltype6(True, getOperationText(tipsclass(itm).Operationstype))
                     End If
                     ' Type 6 values are "yyyy/MM/dd HH:mm d/h/m". The text before the last space
                     ' fills both pickers, and the last token is split on "/".
-                    .DTDate.Value = Mid(tipsclass(ii).tipstime, 1, InStrRev(tipsclass(ii).tipstime, " ") - 1)
-                    .DTTime.Value = Mid(tipsclass(ii).tipstime, 1, InStrRev(tipsclass(ii).tipstime, " ") - 1)
-                    Dim tempstr As String = Mid(tipsclass(ii).tipstime, InStrRev(tipsclass(ii).tipstime, " ") + 1)
-                    .TxtCircleDay.Text = Mid(tempstr, 1, InStr(tempstr, "/") - 1)
-                    tempstr = Mid(tempstr, InStr(tempstr, "/") + 1)
-                    .TxtCircleHour.Text = Mid(tempstr, 1, InStr(tempstr, "/") - 1)
-                    .TxtCircleMinute.Text = Mid(tempstr, InStr(tempstr, "/") + 1)
+                    .DTDate.Value = Mid(tipsclass(itm).tipstime, 1, InStrRev(tipsclass(itm).tipstime, " ") - 1)
+                    .DTTime.Value = Mid(tipsclass(itm).tipstime, 1, InStrRev(tipsclass(itm).tipstime, " ") - 1)
+                    Dim cycle As String = Mid(tipsclass(itm).tipstime, InStrRev(tipsclass(itm).tipstime, " ") + 1)
+                    .TxtCircleDay.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                    cycle = Mid(cycle, InStr(cycle, "/") + 1)
+                    .TxtCircleHour.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                    .TxtCircleMinute.Text = Mid(cycle, InStr(cycle, "/") + 1)
                 Case 7
-                    setlvwDefine(ii)
+                    setlvwDefine(itm)
             End Select
         End With
     End Sub
@@ -1379,37 +1378,37 @@ Module setfrmset
             Dim kk As Integer
             If .LvwDefine.Items.Count > 1 Then
                 Dim dtTime As Date
-                Dim dtdate As String
+                Dim strCircleshow As String
                 ' DTDate anchors the sequence, so added days and hours carry past midnight
                 ' correctly before HH:mm is taken.
                 dtTime = CDate(.DTDate.Value.ToString("yyyy/MM/dd") & " " & .LvwDefine.Items(0).SubItems(2).Text)
-                dtdate = .LvwDefine.Items(0).SubItems(1).Text
+                strCircleshow = .LvwDefine.Items(0).SubItems(1).Text
                 ' A duration has an optional day part ending in 天, an optional hour part ending in
                 ' 时 and an optional minute part ending in 分, e.g. "2天3时10分" or "40分". Each part is
                 ' read from after the previous marker present, and a missing marker gives 0. Int
                 ' needs digits between the markers.
-                Dim iDay As Integer = If(InStr(dtdate, "天") = 0, 0, Int(Mid(dtdate, 1, InStr(dtdate, "天") - 1)))
-                Dim iHour As Integer = If(InStr(dtdate, "时") = 0, 0, If(InStr(dtdate, "天") = 0, _
-                                     Int(Mid(dtdate, 1, InStr(dtdate, "时") - 1)), Int(Mid(dtdate, InStr(dtdate, "天") + 1, InStr(dtdate, "时") - 1 - InStr(dtdate, "天")))))
-                Dim iMM As Integer = If(InStr(dtdate, "分") = 0, 0, (If(InStr(dtdate, "时") = 0, If(InStr(dtdate, "天") = 0, _
-                            Int(Mid(dtdate, 1, InStr(dtdate, "分") - 1)), Int(Mid(dtdate, InStr(dtdate, "天") + 1, InStr(dtdate, "分") - 1 - InStr(dtdate, "天")))), _
-                            (Int(Mid(dtdate, InStr(dtdate, "时") + 1, InStr(dtdate, "分") - 1 - InStr(dtdate, "时")))))))
+                Dim iDay As Integer = If(InStr(strCircleshow, "天") = 0, 0, Int(Mid(strCircleshow, 1, InStr(strCircleshow, "天") - 1)))
+                Dim iHour As Integer = If(InStr(strCircleshow, "时") = 0, 0, If(InStr(strCircleshow, "天") = 0, _
+                                     Int(Mid(strCircleshow, 1, InStr(strCircleshow, "时") - 1)), Int(Mid(strCircleshow, InStr(strCircleshow, "天") + 1, InStr(strCircleshow, "时") - 1 - InStr(strCircleshow, "天")))))
+                Dim iMinute As Integer = If(InStr(strCircleshow, "分") = 0, 0, (If(InStr(strCircleshow, "时") = 0, If(InStr(strCircleshow, "天") = 0, _
+                            Int(Mid(strCircleshow, 1, InStr(strCircleshow, "分") - 1)), Int(Mid(strCircleshow, InStr(strCircleshow, "天") + 1, InStr(strCircleshow, "分") - 1 - InStr(strCircleshow, "天")))), _
+                            (Int(Mid(strCircleshow, InStr(strCircleshow, "时") + 1, InStr(strCircleshow, "分") - 1 - InStr(strCircleshow, "时")))))))
                 dtTime = dtTime.AddDays(iDay)
                 dtTime = dtTime.AddHours(iHour)
-                dtTime = dtTime.AddMinutes(iMM)
+                dtTime = dtTime.AddMinutes(iMinute)
                 For kk = 1 To .LvwDefine.Items.Count - 1
                     .LvwDefine.Items(kk).SubItems(2).Text = dtTime.ToString("HH:mm")
-                    dtdate = .LvwDefine.Items(kk).SubItems(1).Text
+                    strCircleshow = .LvwDefine.Items(kk).SubItems(1).Text
 
-                    iDay = If(InStr(dtdate, "天") = 0, 0, Int(Mid(dtdate, 1, InStr(dtdate, "天") - 1)))
-                    iHour = If(InStr(dtdate, "时") = 0, 0, If(InStr(dtdate, "天") = 0, _
-                                         Int(Mid(dtdate, 1, InStr(dtdate, "时") - 1)), Int(Mid(dtdate, InStr(dtdate, "天") + 1, InStr(dtdate, "时") - 1 - InStr(dtdate, "天")))))
-                    iMM = If(InStr(dtdate, "分") = 0, 0, (If(InStr(dtdate, "时") = 0, If(InStr(dtdate, "天") = 0, _
-                                Int(Mid(dtdate, 1, InStr(dtdate, "分") - 1)), Int(Mid(dtdate, InStr(dtdate, "天") + 1, InStr(dtdate, "分") - 1 - InStr(dtdate, "天")))), _
-                                (Int(Mid(dtdate, InStr(dtdate, "时") + 1, InStr(dtdate, "分") - 1 - InStr(dtdate, "时")))))))
+                    iDay = If(InStr(strCircleshow, "天") = 0, 0, Int(Mid(strCircleshow, 1, InStr(strCircleshow, "天") - 1)))
+                    iHour = If(InStr(strCircleshow, "时") = 0, 0, If(InStr(strCircleshow, "天") = 0, _
+                                         Int(Mid(strCircleshow, 1, InStr(strCircleshow, "时") - 1)), Int(Mid(strCircleshow, InStr(strCircleshow, "天") + 1, InStr(strCircleshow, "时") - 1 - InStr(strCircleshow, "天")))))
+                    iMinute = If(InStr(strCircleshow, "分") = 0, 0, (If(InStr(strCircleshow, "时") = 0, If(InStr(strCircleshow, "天") = 0, _
+                                Int(Mid(strCircleshow, 1, InStr(strCircleshow, "分") - 1)), Int(Mid(strCircleshow, InStr(strCircleshow, "天") + 1, InStr(strCircleshow, "分") - 1 - InStr(strCircleshow, "天")))), _
+                                (Int(Mid(strCircleshow, InStr(strCircleshow, "时") + 1, InStr(strCircleshow, "分") - 1 - InStr(strCircleshow, "时")))))))
                     dtTime = dtTime.AddDays(iDay)
                     dtTime = dtTime.AddHours(iHour)
-                    dtTime = dtTime.AddMinutes(iMM)
+                    dtTime = dtTime.AddMinutes(iMinute)
                 Next
             End If
         End With
