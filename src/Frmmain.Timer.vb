@@ -174,8 +174,7 @@ Partial Public Class Frmmain
                             If tipsclass(i).isLunarCalendar = True Then
                                 ' Lunar monthly: tipstime must contain the mode-6 value of
                                 ' GetChineseDateTime for today, wrapped in slashes.
-                                ' CDate(Format(...)) drops the time of day before the conversion.
-                                If InStr(tipsclass(i).tipstime, "/" + FrmCalendar.Cdr.GetChineseDateTime(CDate(Format(UseNow, "yyyy/MM/dd")), 6) + "/") <> 0 Then
+                                If InStr(tipsclass(i).tipstime, "/" + FrmCalendar.Cdr.GetChineseDateTime(UseNow.Date, 6) + "/") <> 0 Then
                                     If Mid(tipsclass(i).tipstime, InStr(tipsclass(i).tipstime, " ") + 1) + ":00" = If(tipsclass(i).OperationsTipsEarly And tipsclass(i).tipssort = 3, UseNow.AddMinutes(1).ToString("HH:mm:ss"), UseNow.ToString("HH:mm:ss")) Then
                                         If tipsclass(i).tipssort = 1 Then
                                             If tipnum(0) = -1 Then
@@ -242,7 +241,7 @@ Partial Public Class Frmmain
                                 ' Lunar yearly: tipstime must contain today's mode-7 value of
                                 ' GetChineseDateTime. The time of day is read from character 9 on,
                                 ' so the date part must take exactly the first eight characters.
-                                If InStr(tipsclass(i).tipstime, FrmCalendar.Cdr.GetChineseDateTime(CDate(Format(UseNow, "yyyy/MM/dd")), 7)) <> 0 Then
+                                If InStr(tipsclass(i).tipstime, FrmCalendar.Cdr.GetChineseDateTime(UseNow.Date, 7)) <> 0 Then
                                     If Mid(tipsclass(i).tipstime, 9) + ":00" = If(tipsclass(i).OperationsTipsEarly And tipsclass(i).tipssort = 3, UseNow.AddMinutes(1).ToString("HH:mm:ss"), UseNow.ToString("HH:mm:ss")) Then
                                         If tipsclass(i).tipssort = 1 Then
                                             If tipnum(0) = -1 Then

@@ -97,7 +97,7 @@ Partial Public Class Frmmain
                             If tipsclass(i).isLunarCalendar = True Then
                                 ' The day number is wrapped in slashes so that day 1 does not
                                 ' match inside "/11/" or "/21/".
-                                If Not InStr(tipsclass(i).tipstime, "/" & FrmCalendar.Cdr.GetChineseDateTime(CDate(Format(Now, "yyyy/MM/dd")), 6) & "/") = 0 Then
+                                If Not InStr(tipsclass(i).tipstime, "/" & FrmCalendar.Cdr.GetChineseDateTime(Today, 6) & "/") = 0 Then
                                     If tipsclass(i).isvalid <> "暂停" And Mid(tipsclass(i).tipstime, InStr(tipsclass(i).tipstime, " ") + 1) & ":00" < Now.ToString("HH:mm:ss") Then
                                         If tipnum(0) = -1 Then
                                             tipnum(0) = i
@@ -126,7 +126,7 @@ Partial Public Class Frmmain
                         '每年提醒
                         If ShowTipsToday(i) Then
                             If tipsclass(i).isLunarCalendar = True Then
-                                If Not InStr(tipsclass(i).tipstime, FrmCalendar.Cdr.GetChineseDateTime(CDate(Format(Now, "yyyy/MM/dd")), 7)) = 0 Then
+                                If Not InStr(tipsclass(i).tipstime, FrmCalendar.Cdr.GetChineseDateTime(Today, 7)) = 0 Then
                                     ' For lunar yearly reminders the time text starts at the ninth
                                     ' character.
                                     If tipsclass(i).isvalid <> "暂停" And Mid(tipsclass(i).tipstime, 9) & ":00" < Now.ToString("HH:mm:ss") Then

@@ -3,9 +3,9 @@ Partial Public Class Frmset
     Inherits System.Windows.Forms.Form
 
     Private Sub TxtCircleDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCircleDay.KeyPress
-        ' Only digits and backspace (code 8) get through; every other key is swallowed. All the
+        ' Only digits and backspace get through; every other key is swallowed. All the
         ' number boxes below use the same filter.
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -21,14 +21,14 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub TxtCircleHour_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCircleHour.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
     End Sub
 
     Private Sub TxtCircleMinute_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCircleMinute.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -96,7 +96,7 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub TxtDefineCircleDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDefineCircleDay.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -107,7 +107,7 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub TxtDefineCircleHour_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDefineCircleHour.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -118,7 +118,7 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub TxtDefineCircleMinute_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDefineCircleMinute.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -259,7 +259,7 @@ Partial Public Class Frmset
     End Sub
 
     Private Sub TxtDefineCirclenum_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDefineCirclenum.KeyPress
-        If (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8) Then
+        If (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
         Else
             e.Handled = True
         End If
@@ -306,10 +306,9 @@ Partial Public Class Frmset
         If ChkChineseDate.Checked Then
             If DTDate.Visible Then
                 DTDate.Visible = False
-                ' The combo box starts at the lunar form of the date in DTDate. The ToString and
-                ' CDate round trip drops the time of day. The day-31 box is hidden while lunar
-                ' dates are in use.
-                CBChineseDay.Text = FrmCalendar.Cdr.GetChineseDateTime(CDate(DTDate.Value.ToString("yyyy/MM/dd")), 0)
+                ' The combo box starts at the lunar form of the date in DTDate. The day-31 box is
+                ' hidden while lunar dates are in use.
+                CBChineseDay.Text = FrmCalendar.Cdr.GetChineseDateTime(DTDate.Value.Date, 0)
                 CBChineseDay.Visible = True
             End If
             chkday31.Visible = False

@@ -45,18 +45,18 @@ Module base
     '判断今日是否显示提醒
     Public Function ShowTipsToday(ByVal itm As Integer) As Boolean
         If tipsclass(itm).TipsWorkday = True Then
-            If FrmCalendar.Cdr.isWorkday(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '工作日
+            If FrmCalendar.Cdr.isWorkday(Today) Then '工作日
                 Return True
             End If
         End If
         If tipsclass(itm).TipsLawHoliday = True Then
-            If FrmCalendar.Cdr.isLawHoliday(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '调休
+            If FrmCalendar.Cdr.isLawHoliday(Today) Then '调休
                 Return True
             End If
         End If
         If tipsclass(itm).TipsWeekends = True Then
-            If FrmCalendar.Cdr.isWeekends(CType(Format(Now, "yyyy-MM-dd"), Date)) Then '休息
-                If FrmCalendar.Cdr.isExtraWorkday(CType(Format(Now, "yyyy-MM-dd"), Date)) = False Then '非额外工作日
+            If FrmCalendar.Cdr.isWeekends(Today) Then '休息
+                If FrmCalendar.Cdr.isExtraWorkday(Today) = False Then '非额外工作日
                     Return True
                 End If
             End If

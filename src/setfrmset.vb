@@ -1323,7 +1323,7 @@ Module setfrmset
                         ' If this lunar year's date and time have passed, GetChineseDateTime(Now,
                         ' 1) plus one is used instead. Example: "每年03/01 08:00" gives "03/01" from
                         ' Mid(…, 3, 5) and "08:00" from Mid(…, 9).
-                        If CDate(FrmCalendar.Cdr.CtoGDay2(FrmCalendar.Cdr.GetChineseDateTime(Now, 1) & "/" & Mid(tipsclass(itm).tipstime, 3, 5).ToString).ToString("yyyy/MM/dd") & " " & _
+                        If CDate(FrmCalendar.Cdr.CtoGDay2(FrmCalendar.Cdr.GetChineseDateTime(Now, 1) & "/" & Mid(tipsclass(itm).tipstime, 3, 5)).ToString("yyyy/MM/dd") & " " & _
                                      Mid(tipsclass(itm).tipstime, 9)) < Now Then
                             .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(CInt(FrmCalendar.Cdr.GetChineseDateTime(Now, 1)) + 1 & _
                                                                                           "/" & tipsclass(itm).tipstime.Substring(2, 5), 1)
