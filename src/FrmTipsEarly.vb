@@ -88,8 +88,7 @@ Public Class FrmTipsEarly
     Private Sub FrmTipsEarly_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If blnDragging = True Then
             MoveToPoint = Me.PointToScreen(New Point(e.X, e.Y))
-            ' Subtracting the grab offset keeps the grabbed point under the cursor: grabbed at
-            ' (20,10), cursor at screen (500,300) puts the form at (480,290).
+            ' Subtracting the grab offset keeps the grabbed point under the cursor.
             MoveToPoint.Offset(OriginalLocation.X * -1, OriginalLocation.Y * -1)
             Me.Location = MoveToPoint
         End If

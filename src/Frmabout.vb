@@ -22,8 +22,7 @@ Public Class Frmabout
     Private Sub Timerabout_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerabout.Tick
 
         ' Moves the text up 2 px per tick and restarts it at the panel's bottom edge once it is
-        ' wholly above. With 597 px of text and a 159 px panel, one cycle is 756 px, or 378 ticks
-        ' of 150 ms, about 57 s.
+        ' wholly above.
         If Txtagreemen.Top > 0 - Txtagreemen.Height Then
             Txtagreemen.Top = Txtagreemen.Top - 2
         Else

@@ -32,7 +32,6 @@ Partial Public Class Frmmain
             Dim isDue As Boolean
             For i = 0 To tipsclass.Count - 1
                 ' Reminders whose isvalid is "暂停" are skipped, as are those with Tipsshow False.
-                ' Under Option Compare Text, every string equality in this method ignores case.
                 If tipsclass(i).isvalid <> "暂停" And tipsclass(i).Tipsshow = True Then
                     Select Case tipsclass(i).tipstype
                         Case 1
@@ -304,9 +303,8 @@ Partial Public Class Frmmain
                             End If
                         Case 6
                             ' Repeating schedule: while isGetType6Time is False, this tick only
-                            ' computes and caches the next due time as a full timestamp string.
-                            ' Matching happens only once the flag is True, and this handler never
-                            ' sets it True.
+                            ' computes and caches the next due time as a full timestamp string, and
+                            ' GetType6Time sets the flag. Later ticks match against that time.
                             If tipsclass(i).isGetType6Time = False Then
                                 tipsclass(i).GetType6Time = GetType6Time(tipsclass(i).tipstime, i).ToString("yyyy/MM/dd HH:mm:ss")
                             Else
@@ -405,8 +403,7 @@ Partial Public Class Frmmain
                     If tipsclass(frmOperation(i).itmnumber).Operationstype = 1 Or tipsclass(frmOperation(i).itmnumber).Operationstype = 2 Then
                         frmOperation(i).LblOperationsEarly.Text = If(tipsclass(frmOperation(i).itmnumber).Operationstype = 1, "60秒后打开", "60秒后关闭") + tipsclass(frmOperation(i).itmnumber).OperationsCommand
                         ' The form is widened to the label plus 50 pixels, and the time label is
-                        ' centred. With a 401-pixel form and a 200-pixel label, 100.5 is assigned
-                        ' to Left as an integer, giving 100.
+                        ' centred.
                         frmOperation(i).Width = frmOperation(i).LblOperationsEarly.Width + 50
                         frmOperation(i).LblTiptime.Left = (frmOperation(i).Width - frmOperation(i).LblTiptime.Width) / 2
                     Else

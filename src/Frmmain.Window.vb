@@ -39,16 +39,11 @@ Partial Public Class Frmmain
                                     If tipnum(0) = -1 Then
                                         tipnum(0) = i
                                     Else
-                                        ' Grows tipnum by one slot. The old Count becomes the new
-                                        ' upper bound, and the new last slot then gets i.
                                         ReDim Preserve tipnum(tipnum.Count)
                                         tipnum(tipnum.LongCount - 1) = i
                                     End If
                                 End If
                             Else
-                                ' InStr is 1-based, so InStr - 1 is the length of the date part
-                                ' before the space, and Substring(InStr) starts just after the
-                                ' space.
                                 isDue = False
                                 isDue = tipsclass(i).isvalid <> "暂停" And tipsclass(i).tipstime.Substring(0, InStr(tipsclass(i).tipstime, " ") - 1) = Now.ToString("yyyy/MM/dd") And tipsclass(i).tipstime.Substring(InStr(tipsclass(i).tipstime, " ")) & ":00" < Now.ToString("HH:mm:ss")
                                 If isDue Then
@@ -162,8 +157,6 @@ Partial Public Class Frmmain
                                         tipnum(0) = i
                                     Else
                                         ReDim Preserve tipnum(tipnum.Count)
-                                        ' Count and LongCount give the same length here; either
-                                        ' indexes the slot just added.
                                         tipnum(tipnum.Count - 1) = i
                                     End If
                                 End If
@@ -250,8 +243,6 @@ Partial Public Class Frmmain
     Private Sub Frmmain_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If blnDragging = True Then
             MoveToPoint = Me.PointToScreen(New Point(e.X, e.Y))
-            ' With a grab at (10,5) and the cursor at screen (300,200), the window moves to
-            ' (290,195).
             MoveToPoint.Offset(OriginalLocation.X * -1, OriginalLocation.Y * -1)
             Me.Location = MoveToPoint
         End If

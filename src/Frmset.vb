@@ -39,11 +39,6 @@ Partial Public Class Frmset
     Friend WithEvents LblCloseApp As System.Windows.Forms.Label
     Friend WithEvents LblOpenApp As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' Declared without an initializer, so it holds Nothing until some code in this class assigns
-    ''' it. A read before that gets Nothing, not an empty string. Being Private, only members of
-    ''' Frmset (in any partial part) can reach it.
-    ''' </summary>
     Private stmpfile As String
 
 End Class

@@ -19,16 +19,13 @@ Public Class Frmtips
             ' screen.
             Select Case .CbTipStartPosition.SelectedIndex
                 Case 0
-                    ' The result of "/" is rounded to Integer on assignment, e.g. (1080 - 229) / 2
-                    ' = 425.5 becomes 426.
                     Me.Top = (Screen.PrimaryScreen.Bounds.Height - Me.Height) / 2
                     Me.Left = (Screen.PrimaryScreen.Bounds.Width - Me.Width) / 2
                 Case 1
                     Me.Top = 3
                     Me.Left = 3
                 Case 2
-                    ' Bottom positions sit 41 px above the screen bottom, e.g. 1080 - 229 - 3 - 38
-                    ' = 810.
+                    ' Bottom positions sit 41 px above the screen bottom.
                     Me.Top = Screen.PrimaryScreen.Bounds.Height - Me.Height - 3 - 38
                     Me.Left = 3
                 Case 3
