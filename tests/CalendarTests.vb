@@ -2,7 +2,7 @@ Imports Easyintimer
 Imports System.Reflection
 
 ''' <summary>
-''' Job 4 and the day filters: the lunar calendar pop-up, the conversions and the holiday rules.
+''' The lunar calendar pop-up, the conversions, the holiday rules and the day filters.
 ''' </summary>
 Public Class CalendarTests
     Inherits ProgramTest

@@ -2,7 +2,7 @@ Imports Easyintimer
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 13, 14, 15 and 17: settings, the do-not-disturb mode, the about box and help.
+''' Settings, the do-not-disturb mode, the about box and help.
 ''' </summary>
 Public Class MainWindowTests
     Inherits ProgramTest

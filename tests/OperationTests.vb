@@ -2,7 +2,7 @@ Imports Easyintimer
 Imports System.Diagnostics
 
 ''' <summary>
-''' Jobs 11 and 12: timed operations made in Frmset's operation layout, and run by Control.
+''' Timed operations made in Frmset's operation layout, and run by Control.
 ''' </summary>
 Public Class OperationTests
     Inherits ProgramTest

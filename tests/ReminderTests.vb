@@ -2,7 +2,7 @@ Imports Easyintimer
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 2, 3, 5, 6, 7, 8 and 10: the reminder screens and the list, through Frmmain's and Frmset's
+''' The reminder screens and the list, through Frmmain's and Frmset's
 ''' controls.
 ''' </summary>
 Public Class ReminderTests

@@ -1,7 +1,7 @@
 Imports Easyintimer
 
 ''' <summary>
-''' The rules the jobs rest on: an invalid edit restores the stored schedule, and the next time of a
+''' An invalid edit restores the stored schedule, and the next time of a
 ''' cycle.
 ''' </summary>
 Public Class RuleTests

@@ -1,7 +1,7 @@
 Imports Easyintimer
 
 ''' <summary>
-''' Job 9 and the temporary sound copies: a reminder fires at its minute with its sound.
+''' A reminder fires at its minute with its sound, and the temporary sound copies.
 ''' </summary>
 Public Class SoundTests
     Inherits ProgramTest

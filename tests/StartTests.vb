@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1: the main window lists what remind.eit holds, with each item's state.
+''' The main window lists what remind.eit holds, with each item's state.
 ''' </summary>
 Public Class StartTests
     Inherits ProgramTest

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 16: the update check against the update server stand-in (stubs/update-server.conf, reached
+''' The update check against the update server stand-in (stubs/update-server.conf, reached
 ''' through http_proxy).
 ''' </summary>
 Public Class UpdateTests
