@@ -288,8 +288,8 @@ Partial Public Class Frmmain
 
     Private Sub CbTipStartPosition_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CbTipStartPosition.SelectedIndexChanged
         Dim CurPath As String = Application.StartupPath + "\setting.ini"
-        Dim isExitsFile As IO.FileInfo = New IO.FileInfo(CurPath)
-        If isExitsFile.Exists Then
+        Dim SettingFile As IO.FileInfo = New IO.FileInfo(CurPath)
+        If SettingFile.Exists Then
             WriteINI("Options", "TipStartPosition", Trim(CbTipStartPosition.SelectedIndex + 1), CurPath)
         Else
             WriteINI("Options", "TipStartPosition", Trim(CbTipStartPosition.SelectedIndex + 1), CurPath)

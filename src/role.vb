@@ -2,24 +2,24 @@ Imports System
 Imports Microsoft.VisualBasic
 Imports System.Runtime.InteropServices
 Public Class tips
-    Public tipssort As Integer '事项序号
+    Public tipssort As Integer '事项类别：1提醒，3操作
     Public name As String      '事件名字
     Public tipstext As String = ""  '事件内容
     Public tipstime As String  '提醒时间
     Public tipsfoward As Integer '提前多少分钟通知
-    Public isvalid As String   '人物是否有效
+    Public isvalid As String   '任务是否有效
     Public tipstype As Integer   '提示类型
     Public Operationstype As Integer   '事件动作类型
-    Public isGetType6Time As Boolean  '事件动作类型为6时，是否读取网上时间
-    Public GetType6Time As String  '事件动作类型为6时，网络时间URL
-    Public isGetType7Time As Boolean  '事件动作类型为7时，是否读取网上时间
-    Public GetType7Time As String  '事件动作类型为7时，网络时间完整URL
-    Public isType7tip As Boolean  '事件动作类型为7时，下次规则是否提醒
-    Public Type7tiptext As String  '事件动作类型为7时，下次规则的内容
+    Public isGetType6Time As Boolean  '提示类型为6时，是否已算出下次提醒时间
+    Public GetType6Time As String  '提示类型为6时，下次提醒时间
+    Public isGetType7Time As Boolean  '提示类型为7时，是否已算出下次提醒时间
+    Public GetType7Time As String  '提示类型为7时，下次提醒时间
+    Public isType7tip As Boolean  '提示类型为7时，下次规则是否提醒
+    Public Type7tiptext As String  '提示类型为7时，下次规则的内容
     Public OperationsCommand As String  '事件动作命令行
-    Public OperationsCommandArg As String  '事件动作命令行
+    Public OperationsCommandArg As String  '事件动作命令行参数
     Public OperationsTipsEarly As Boolean
-    Public isnotdel As Boolean = False  '不可删除标志
+    Public isnotdel As Boolean = False  '仍在列表中（未删除）标志
     Public isLunarCalendar As Boolean = False  '农历标志
     Public TipsLawHoliday As Boolean   '仅节假日
     Public TipsWeekends As Boolean     '仅双休
