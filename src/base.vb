@@ -630,71 +630,71 @@ Module base
 
     '将主窗体所写内容回存到配置文件
     Public Sub WriteINI()
-        Dim num1 As Integer, num2 As Integer, num3 As Integer
-        Dim inum As Integer = 0
+        Dim i As Integer, section As Integer, newnum As Integer
+        Dim keptcount As Integer = 0
         Dim path As String = Application.StartupPath + "\remind.eit"
         With Frmmain
             If .Lvw.Items.Count > 0 Or .LvwOperation.Items.Count > 0 Then
                 If .Lvw.Items.Count > 0 Then
-                    For num1 = 0 To .Lvw.Items.Count - 1
-                        tipsclass(Int(.Lvw.Items(num1).SubItems(0).Text) - 1).isnotdel = True
-                        inum += 1
+                    For i = 0 To .Lvw.Items.Count - 1
+                        tipsclass(Int(.Lvw.Items(i).SubItems(0).Text) - 1).isnotdel = True
+                        keptcount += 1
                     Next
                 Else
 
                 End If
                 If .LvwOperation.Items.Count > 0 Then
-                    For num1 = 0 To .LvwOperation.Items.Count - 1
-                        tipsclass(Int(.LvwOperation.Items(num1).SubItems(0).Text) - 1).isnotdel = True
-                        inum += 1
+                    For i = 0 To .LvwOperation.Items.Count - 1
+                        tipsclass(Int(.LvwOperation.Items(i).SubItems(0).Text) - 1).isnotdel = True
+                        keptcount += 1
                     Next
                 End If
 
-                num3 = 0
-                WriteINI("tipstotal", "total", Str(inum), path)
-                For num1 = 0 To tipsclass.Count - 1
-                    EraseINISection(path, "tips" + Trim(num1 + 1))
-                    If tipsclass(num1).isnotdel = True Then
-                        WriteINI("tips" + Trim(num3 + 1), "tipssort", Trim(tipsclass(num1).tipssort), path)
-                        WriteINI("tips" + Trim(num3 + 1), "name", tipsclass(num1).name, path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipstext", tipsclass(num1).tipstext, path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipstime", tipsclass(num1).tipstime, path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipsfoward", "0", path)
-                        WriteINI("tips" + Trim(num3 + 1), "isvalid", tipsclass(num1).isvalid, path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipstype", tipsclass(num1).tipstype, path)
-                        If tipsclass(num1).tipssort = 3 Then    '写入操作类
-                            WriteINI("tips" + Trim(num3 + 1), "Operationstype", tipsclass(num1).Operationstype, path)
-                            WriteINI("tips" + Trim(num3 + 1), "OperationsTipsEarly", IIf(tipsclass(num1).OperationsTipsEarly = True, "1", "0"), path)
+                newnum = 0
+                WriteINI("tipstotal", "total", Str(keptcount), path)
+                For i = 0 To tipsclass.Count - 1
+                    EraseINISection(path, "tips" + Trim(i + 1))
+                    If tipsclass(i).isnotdel = True Then
+                        WriteINI("tips" + Trim(newnum + 1), "tipssort", Trim(tipsclass(i).tipssort), path)
+                        WriteINI("tips" + Trim(newnum + 1), "name", tipsclass(i).name, path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipstext", tipsclass(i).tipstext, path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipstime", tipsclass(i).tipstime, path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipsfoward", "0", path)
+                        WriteINI("tips" + Trim(newnum + 1), "isvalid", tipsclass(i).isvalid, path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipstype", tipsclass(i).tipstype, path)
+                        If tipsclass(i).tipssort = 3 Then    '写入操作类
+                            WriteINI("tips" + Trim(newnum + 1), "Operationstype", tipsclass(i).Operationstype, path)
+                            WriteINI("tips" + Trim(newnum + 1), "OperationsTipsEarly", IIf(tipsclass(i).OperationsTipsEarly = True, "1", "0"), path)
 
-                            If tipsclass(num1).Operationstype = 1 Then
-                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
-                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommandArg", If(tipsclass(num1).OperationsCommandArg <> "", tipsclass(num1).OperationsCommandArg, ""), path)
+                            If tipsclass(i).Operationstype = 1 Then
+                                WriteINI("tips" + Trim(newnum + 1), "OperationsCommand", tipsclass(i).OperationsCommand, path)
+                                WriteINI("tips" + Trim(newnum + 1), "OperationsCommandArg", If(tipsclass(i).OperationsCommandArg <> "", tipsclass(i).OperationsCommandArg, ""), path)
                             End If
-                            If tipsclass(num1).Operationstype = 2 Then
-                                WriteINI("tips" + Trim(num3 + 1), "OperationsCommand", tipsclass(num1).OperationsCommand, path)
+                            If tipsclass(i).Operationstype = 2 Then
+                                WriteINI("tips" + Trim(newnum + 1), "OperationsCommand", tipsclass(i).OperationsCommand, path)
                             End If
                         End If
 
-                        If (tipsclass(num1).tipssort = 3 And tipsclass(num1).OperationsTipsEarly = True) Or tipsclass(num1).tipssort = 1 Then     '写入提醒类
-                            WriteINI("tips" + Trim(num3 + 1), "tipsmusic", tipsclass(num1).tipsmusic, path)
-                            WriteINI("tips" + Trim(num3 + 1), "tipsmusictype", tipsclass(num1).tipsmusictype, path)
+                        If (tipsclass(i).tipssort = 3 And tipsclass(i).OperationsTipsEarly = True) Or tipsclass(i).tipssort = 1 Then     '写入提醒类
+                            WriteINI("tips" + Trim(newnum + 1), "tipsmusic", tipsclass(i).tipsmusic, path)
+                            WriteINI("tips" + Trim(newnum + 1), "tipsmusictype", tipsclass(i).tipsmusictype, path)
                         End If
 
-                        WriteINI("tips" + Trim(num3 + 1), "isLunarCalendar", IIf(tipsclass(num1).isLunarCalendar = True, "1", "0"), path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipsinLawHoliday", IIf(tipsclass(num1).TipsLawHoliday = True, "1", "0"), path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipsinWeekends", IIf(tipsclass(num1).TipsWeekends = True, "1", "0"), path)
-                        WriteINI("tips" + Trim(num3 + 1), "tipsinWorkday", IIf(tipsclass(num1).TipsWorkday = True, "1", "0"), path)
-                        num3 += 1
+                        WriteINI("tips" + Trim(newnum + 1), "isLunarCalendar", IIf(tipsclass(i).isLunarCalendar = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipsinLawHoliday", IIf(tipsclass(i).TipsLawHoliday = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipsinWeekends", IIf(tipsclass(i).TipsWeekends = True, "1", "0"), path)
+                        WriteINI("tips" + Trim(newnum + 1), "tipsinWorkday", IIf(tipsclass(i).TipsWorkday = True, "1", "0"), path)
+                        newnum += 1
                     End If
                 Next
             Else
                 If GetINI("tipstotal", "total", "", path) <> "" Then
-                    num1 = GetINI("tipstotal", "total", "", path)
-                    If num1 < 1 Then
+                    i = GetINI("tipstotal", "total", "", path)
+                    If i < 1 Then
                         Exit Sub
                     Else
-                        For num2 = 1 To num1
-                            EraseINISection(path, "tips" + Trim(num2))
+                        For section = 1 To i
+                            EraseINISection(path, "tips" + Trim(section))
                         Next
                         EraseINISection(path, "tipstotal")
                     End If
