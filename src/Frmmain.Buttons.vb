@@ -104,7 +104,7 @@ Partial Public Class Frmmain
         End If
     End Sub
 
-    Private Sub TSMBcakupOperation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMBcakupOperation.Click
+    Private Sub TSMBackupOperation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMBackupOperation.Click
         ' The sentinel name in the first entry means there are no tasks, so there is no file worth
         ' copying.
         If tipsclass(0).name = "$&NoOneTipsNow&$" = False Then
@@ -213,7 +213,7 @@ Partial Public Class Frmmain
         If BtnBackup.Text = "备份提醒" Then
             TSMBackup_Click(Me, New System.EventArgs)
         Else
-            TSMBcakupOperation_Click(Me, New System.EventArgs)
+            TSMBackupOperation_Click(Me, New System.EventArgs)
         End If
     End Sub
 

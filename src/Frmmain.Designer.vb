@@ -76,7 +76,7 @@ Partial Class Frmmain
         Me.TSMChangeOperation = New System.Windows.Forms.ToolStripMenuItem
         Me.TSMPauseOperation = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
-        Me.TSMBcakupOperation = New System.Windows.Forms.ToolStripMenuItem
+        Me.TSMBackupOperation = New System.Windows.Forms.ToolStripMenuItem
         Me.TSMLoadOperation = New System.Windows.Forms.ToolStripMenuItem
         Me.Button1 = New System.Windows.Forms.Button
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
@@ -560,7 +560,7 @@ Partial Class Frmmain
         '
         'CMSLvwOperation
         '
-        Me.CMSLvwOperation.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMNewOperation, Me.TSMDelOperation, Me.TSMChangeOperation, Me.TSMPauseOperation, Me.ToolStripSeparator2, Me.TSMBcakupOperation, Me.TSMLoadOperation})
+        Me.CMSLvwOperation.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMNewOperation, Me.TSMDelOperation, Me.TSMChangeOperation, Me.TSMPauseOperation, Me.ToolStripSeparator2, Me.TSMBackupOperation, Me.TSMLoadOperation})
         Me.CMSLvwOperation.Name = "CMSLvw"
         Me.CMSLvwOperation.Size = New System.Drawing.Size(181, 164)
         '
@@ -593,11 +593,11 @@ Partial Class Frmmain
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(177, 6)
         '
-        'TSMBcakupOperation
+        'TSMBackupOperation
         '
-        Me.TSMBcakupOperation.Name = "TSMBcakupOperation"
-        Me.TSMBcakupOperation.Size = New System.Drawing.Size(180, 22)
-        Me.TSMBcakupOperation.Text = "备份操作"
+        Me.TSMBackupOperation.Name = "TSMBackupOperation"
+        Me.TSMBackupOperation.Size = New System.Drawing.Size(180, 22)
+        Me.TSMBackupOperation.Text = "备份操作"
         '
         'TSMLoadOperation
         '

@@ -20,7 +20,7 @@ Partial Class Frmmain
     Friend WithEvents TSMChangeOperation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMPauseOperation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents TSMBcakupOperation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMBackupOperation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMLoadOperation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMOP As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button1 As System.Windows.Forms.Button

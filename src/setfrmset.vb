@@ -1191,7 +1191,7 @@ Module setfrmset
                 fromtime = Mid(rule, InStr(rule, " ") + 1)
                 fromflag = Mid(fromtime, InStr(fromtime, " ") + 1)
                 ' The text is the rest of the rule, spaces and all.
-                Dim TextOnly As String = Mid(fromflag, InStr(fromflag, " ") + 1)
+                Dim ruletext As String = Mid(fromflag, InStr(fromflag, " ") + 1)
                 lstitm = .LvwDefine.Items.Add(intCounts)
                 ' The first two fields are cut including their trailing space, and getDefineSet
                 ' trims them when saving again. A flag of "1" shows as "是"; anything else shows as
@@ -1199,7 +1199,7 @@ Module setfrmset
                 lstitm.SubItems.AddRange(New String() {Mid(rule, 1, InStr(rule, " ")), _
                                                        Mid(fromtime, 1, InStr(fromtime, " ")), _
                                                        If(Trim(Mid(fromflag, 1, InStr(fromflag, " "))) = "1", "是", "否"), _
-                                                       TextOnly})
+                                                       ruletext})
                 ' After the last rule restrules is empty, so the Do condition ends the loop.
                 If InStr(restrules, "|") > 0 Then
                     restrules = Mid(restrules, InStr(restrules, "|") + 1)
