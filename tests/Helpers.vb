@@ -4,8 +4,8 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
 
 ''' <summary>
-''' Base of every test class: each test starts with the shipped setting.ini, an empty remind.eit
-''' beside the program, and new default forms.
+''' Base of every test class: each test starts with the shipped setting.ini and remind.eit beside
+''' the program, and new default forms.
 ''' </summary>
 Public MustInherit Class ProgramTest
     Implements IDisposable
@@ -45,7 +45,7 @@ Public MustInherit Class ProgramTest
         istipsLvwChoose = True
         isnew = False
         File.WriteAllText(SettingFile, "[Options]" & vbLf & "Autostart=0" & vbLf & "oldtips=0" & vbLf & "TipStartPosition=1" & vbLf)
-        File.WriteAllText(RemindFile, "[tipstotal]" & vbLf & "total=0" & vbLf)
+        File.Copy(IO.Path.Combine(Application.StartupPath, "shipped", "remind.eit"), RemindFile, True)
     End Sub
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose

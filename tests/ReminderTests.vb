@@ -132,18 +132,24 @@ Public Class ReminderTests
 
     <Fact>
     Public Sub BackupCopiesTheListAndImportAddsOnlyNewNames()
-        WriteRemind(Daily & "07:00|name=一")
+        ' Into remind.eit as shipped, holding no item yet.
         StartProgram()
         DialogPath = IO.Path.Combine(IO.Path.GetTempPath, "easyintimer-backup.eit")
+        File.WriteAllText(DialogPath, "[tipstotal]" & vbLf & "total=2" & vbLf & "[tips1]" & vbLf & Daily.Replace("|", vbLf) & "07:00" & vbLf & "name=一" & vbLf &
+                                      "[tips2]" & vbLf & Daily.Replace("|", vbLf) & "08:00" & vbLf & "name=二" & vbLf)
+        Main.BtnLead.PerformClick()
+        Assert.Equal({"一|每天07:00|有效", "二|每天08:00|有效"}, Rows(Main.Lvw))
+        Assert.Equal({"2", "二"}, {Ini("tipstotal", "total"), Ini("tips2", "name")})
+
         File.Delete(DialogPath)
         Main.BtnBackup.PerformClick()
         Assert.Equal(File.ReadAllText(RemindFile), File.ReadAllText(DialogPath))
-        Assert.Equal({"备份成功"}, Messages)
+        Assert.Equal({"导入完成！", "备份成功"}, Messages)
 
         File.WriteAllText(DialogPath, "[tipstotal]" & vbLf & "total=2" & vbLf & "[tips1]" & vbLf & Daily.Replace("|", vbLf) & "07:00" & vbLf & "name=一" & vbLf &
                                       "[tips2]" & vbLf & Daily.Replace("|", vbLf) & "10:00" & vbLf & "name=新" & vbLf)
         Main.BtnLead.PerformClick()
-        Assert.Equal({"一|每天07:00|有效", "新|每天10:00|有效"}, Rows(Main.Lvw))
+        Assert.Equal({"一|每天07:00|有效", "二|每天08:00|有效", "新|每天10:00|有效"}, Rows(Main.Lvw))
         Assert.Equal("导入完成！", Messages.Last)
     End Sub
 
